@@ -37,7 +37,7 @@ Public Class frmMain
 
         If Dt.Rows.Count > 0 Then
             With Dt.Rows(0)
-                Me.Text = Me.Text & " - " & .Item("CompanyName").ToString & " (" & Version() & ")"
+                Me.Text = Me.Text & " - " & .Item("CompanyName").ToString & " (" & Common.Version() & ")"
             End With
         End If
 

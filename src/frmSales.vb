@@ -225,7 +225,7 @@ Public Class frmSales
             Case "itemid"
                 If String.IsNullOrEmpty(dr.Cells("itemid").Value.ToString) Then Exit Sub
                 Dim IT As New iItem
-                IT = FindItem(dr.Cells("itemid").Value.ToString)
+                IT = Common.FindItem(dr.Cells("itemid").Value.ToString)
                 If IT.ITEMFOUND Then
                     dr.Cells("descp").Value = IT.ITEMNAME
                     ' Quantity defaults to 1 only when zero or empty, so rescanning a barcode
@@ -287,7 +287,7 @@ Public Class frmSales
                 .Finder()
                 If .ReturnFieldValues(0).ToString <> "" Then
                     Dim IT As New iItem
-                    IT = FindItem(.ReturnFieldValues(0))
+                    IT = Common.FindItem(.ReturnFieldValues(0))
                     If IT.ITEMFOUND Then
                         ' Writing the barcode into cell 0 makes CellValueChanged run the same
                         ' lookup as a scan. The Enter key then commits the edit.
