@@ -1,0 +1,3 @@
+Public Class iDateTimePicker
+    Inherits DateTimePicker
+End Class
