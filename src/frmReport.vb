@@ -1,0 +1,3 @@
+''' <summary>A window that shows one report in its docked rptViewer.</summary>
+Public Class frmReport
+End Class
