@@ -1,6 +1,7 @@
 #!/bin/bash
 # Starts, in the background, what the program reaches on this machine (README "Stand-ins"): an X
-# display when none is set, the CUPS PDF printer, and the SQL Server stand-in on 127.0.0.1.
+# display when none is set, the CUPS PDF printer, the SQL Server stand-in on 127.0.0.1 and the FBR
+# fiscal service stand-in on port 8524 (the program's default Get_FBR_REST_Uri).
 # Usage: source stubs/services.sh DATADIR  (sets DISPLAY; SQL_PORT defaults to 1433)
 root="$(cd "$(dirname "${BASH_SOURCE[0]}")/.." && pwd)"
 data="${1:-$root/run/data}"
@@ -20,4 +21,7 @@ SQL_PORT="${SQL_PORT:-1433}"
 if [ -f "$root/stubs/SqlServer/bin/Release/net48/SqlServer.exe" ] && ! (echo > /dev/tcp/127.0.0.1/$SQL_PORT) 2>/dev/null; then
     mono "$root/stubs/SqlServer/bin/Release/net48/SqlServer.exe" "$SQL_PORT" "$data" > "$data/sqlserver.log" 2>&1 &
     for i in $(seq 50); do (echo > /dev/tcp/127.0.0.1/$SQL_PORT) 2>/dev/null && break; sleep 0.2; done
+fi
+if [ -f "$root/stubs/FBR/bin/Release/net48/FBR.exe" ] && ! (echo > /dev/tcp/127.0.0.1/8524) 2>/dev/null; then
+    mono "$root/stubs/FBR/bin/Release/net48/FBR.exe" 8524 > "$data/fbr.log" 2>&1 &
 fi
