@@ -376,6 +376,7 @@ Partial Class frmBrandItems
             Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.grdBItems.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.grdBItems.AllowUserToAddRows = False
         Me.grdBItems.Location = New System.Drawing.Point(20, 23)
         Me.grdBItems.Name = "grdBItems"
         Me.grdBItems.Size = New System.Drawing.Size(675, 335)

@@ -16,6 +16,11 @@ Public Class frmBrandItems
         End Try
     End Sub
 
+    Private Sub BrandItemsBindingSource_ListChanged(sender As Object, e As System.ComponentModel.ListChangedEventArgs) Handles BrandItemsBindingSource.ListChanged
+        ' Mono's BindingSource.AddNew leaves the position on the old row: the boxes go to the new one.
+        If e.ListChangedType = System.ComponentModel.ListChangedType.ItemAdded Then BrandItemsBindingSource.Position = e.NewIndex
+    End Sub
+
     Private Sub frmBrandItems_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' A failing step is skipped and the form still opens.
         On Error Resume Next

@@ -522,6 +522,7 @@ Partial Class frmItems
             Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.MFDataGridView.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.MFDataGridView.AllowUserToAddRows = False
         Me.MFDataGridView.Location = New System.Drawing.Point(22, 46)
         Me.MFDataGridView.Name = "MFDataGridView"
         Me.MFDataGridView.NextCellOnEnter = True

@@ -14,6 +14,11 @@ Public Class frmItems
         End Try
     End Sub
 
+    Private Sub MFBindingSource_ListChanged(sender As Object, e As System.ComponentModel.ListChangedEventArgs) Handles MFBindingSource.ListChanged
+        ' Mono's BindingSource.AddNew leaves the position on the old row: the boxes go to the new one.
+        If e.ListChangedType = System.ComponentModel.ListChangedType.ItemAdded Then MFBindingSource.Position = e.NewIndex
+    End Sub
+
     Private Sub frmItems_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         On Error Resume Next
 

@@ -1,0 +1,278 @@
+Imports System.Data.SqlClient
+Imports NorvaRix
+
+' J32-J36 master data, J43-J45 listings, J53 finder, J54-J55 tools: each opened by its T-Code
+' and worked through the form's own controls against a fresh database.
+<TestFixture, Apartment(Threading.ApartmentState.STA)>
+Public Class MasterDataTests
+    Private db As String
+
+    <SetUp>
+    Public Sub Setup()
+        db = TestDb.Open("md")
+    End Sub
+
+    <TearDown>
+    Public Sub CloseForms()
+        For Each f In Application.OpenForms.Cast(Of Form).ToList()
+            If f.Visible Then f.Close()
+        Next
+    End Sub
+
+    Private Function Scalar(sql As String) As Object
+        Using cn As New SqlConnection(TestDb.ConnectionString(db)), cmd As New SqlCommand(sql, cn)
+            cn.Open()
+            Return cmd.ExecuteScalar()
+        End Using
+    End Function
+
+    Private Sub Exec(sql As String)
+        Using cn As New SqlConnection(TestDb.ConnectionString(db)), cmd As New SqlCommand(sql, cn)
+            cn.Open()
+            cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    Private Function Opened(Of T As Form)(code As String) As T
+        Assert.AreEqual(code & " opened.", OpenTCode(code))
+        Return Application.OpenForms.OfType(Of T).Last()
+    End Function
+
+    ' A user types into a bound box and leaves it: the value goes into the row.
+    Private Sub Type(tb As TextBox, text As String)
+        tb.Text = text
+        tb.DataBindings(0).WriteValue()
+    End Sub
+
+    Private Sub Items()
+        Exec("insert into mf (ItemID, Descp, SRate) values ('T1', 'Green tea', 50)")
+        Exec("insert into mf (ItemID, Descp, SRate) values ('T2', 'Tea bags', 150)")
+        Exec("insert into mf (ItemID, Descp, SRate) values ('C1', 'Coffee', 200)")
+    End Sub
+
+    Private Function Rows(g As DataGridView, col As String) As String
+        Return String.Join(",", g.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) r.Cells(col).Value.ToString))
+    End Function
+
+    <Test>
+    Public Sub J32_ItemAddedFoundEditedAndAudited()
+        Dim f = Opened(Of frmItems)("M02")
+        f.BindingNavigatorAddNewItem.PerformClick()
+        Type(f.ItemIDTextBox, "IT1")
+        Type(f.DescpTextBox, "Green tea")
+        Type(f.SRateTextBox, "118")
+        Type(f.FixedTaxTextBox, "18")
+        f.ButtonCalcPer.PerformClick()
+        Assert.AreEqual("18", f.TaxPerTextBox.Text)
+        f.TaxPerTextBox.DataBindings(0).WriteValue()
+        f.MFBindingNavigatorSaveItem.PerformClick()
+        Assert.AreEqual(18.0, Scalar("select TaxPer from mf where ItemID = 'IT1'"))
+
+        f.txtFind.Text = "green"
+        f.btnFind.PerformClick()
+        Assert.AreEqual(1, f.MFBindingSource.Count)
+        Type(f.DescpTextBox, "Black tea")
+        f.MFBindingNavigatorSaveItem.PerformClick()
+        Assert.AreEqual("Black tea", Scalar("select Descp from mf where ItemID = 'IT1'"))
+        Assert.AreEqual(1, Scalar("select count(*) from AuditLog where PK = 'ItemID=IT1' and LogType = 'U' and ColumnName = 'Descp' and OldValue = 'Green tea' and NewValue = 'Black tea'"))
+        Assert.AreEqual(1, Scalar("select count(*) from AuditLog where PK = 'ItemID=IT1' and LogType = 'I' and ColumnName = 'TaxPer'"))
+    End Sub
+
+    <Test>
+    Public Sub J33_BrandItemSaved()
+        Exec("insert into Brands (BrandID, BrandName) values (7, 'Acme')")
+        Dim f = Opened(Of frmBrandItems)("M11")
+        f.BindingNavigatorAddNewItem.PerformClick()
+        Type(f.ItemIDTextBox, "B1")
+        Type(f.DescpTextBox, "Acme soap")
+        Type(f.CommissionTextBox, "2.5")
+        f.cboBrandID.SelectedValue = 7
+        f.cboBrandID.DataBindings(0).WriteValue()
+        f.BrandItemsBindingNavigatorSaveItem.PerformClick()
+        Assert.AreEqual(7, Scalar("select BrandID from BrandItems where ItemID = 'B1' and Commission = 2.5"))
+    End Sub
+
+    <Test>
+    Public Sub J34_TableEditorAddsRows()
+        For Each t In {({"M04", "Brands", "5", "Zeta"}), ({"M10", "users", "S1", "Sam"})}
+            Dim f = Opened(Of frmData)(t(0))
+            Dim bs As BindingSource = f.grdData.DataSource
+            Dim r As DataRowView = bs.AddNew()
+            r(0) = t(2)
+            r(1) = t(3)
+            bs.EndEdit()
+            f.btnSave.PerformClick()
+            Assert.AreEqual("Data has been saved successfully.", f.sBar.Text)
+            Assert.AreEqual(t(3), Scalar("select " & CType(bs.DataSource, DataTable).Columns(1).ColumnName & " from " & t(1) & " where " & CType(bs.DataSource, DataTable).Columns(0).ColumnName & " = '" & t(2) & "'"))
+        Next
+    End Sub
+
+    <Test>
+    Public Sub J35_DiscountUserAddedAndRemoved()
+        Exec("insert into Discounts (DiscountID, Discount, Per, Amount) values (3, 'Staff', 10, 0)")
+        Dim f = Opened(Of frmDiscUsers)("M06")
+        f.cboDisc.SelectedValue = 3
+        f.cboUser.SelectedValue = "admin"
+        f.btnAdd.PerformClick()
+        Assert.AreEqual(1, Scalar("select count(*) from DiscountUsers where DiscountID = 3 and UserID = 'admin'"))
+        Assert.AreEqual("admin", Rows(f.grdDiscUsers, "UserID"))
+        f.btnDel.PerformClick()
+        Assert.AreEqual(0, Scalar("select count(*) from DiscountUsers"))
+        Assert.AreEqual("", Rows(f.grdDiscUsers, "UserID"))
+    End Sub
+
+    <Test>
+    Public Sub J36_PastedRowsSavedIntoTable()
+        Exec("insert into Brands (BrandID, BrandName) values (10, 'Old')")
+        Dim f = Opened(Of frmCopyCB)("MD06")
+        f.cboTable.SelectedItem = "Brands"
+        Clipboard.SetText("10" & vbTab & "Alpha" & vbCrLf & "11" & vbTab & "Beta" & vbCrLf)
+        f.btnCheck.PerformClick()
+        Assert.AreEqual(2, f.grdDet.Rows.Count)
+        f.btnSave.PerformClick()
+        Assert.AreEqual("Alpha", Scalar("select BrandName from Brands where BrandID = 10"))
+        Assert.AreEqual("Beta", Scalar("select BrandName from Brands where BrandID = 11"))
+    End Sub
+
+    ' Opens a listing and applies one filter row the way the user sets it.
+    Private Function Listing(code As String) As frmFinder
+        Dim f = Opened(Of frmFinder)(code)
+        f.chkAutoRefresh.Checked = False
+        Return f
+    End Function
+
+    Private Sub Filter(f As frmFinder, by As String, type As String, text As String)
+        f.cboFilterBy.SelectedItem = by
+        f.cboFilterType.SelectedItem = type
+        f.txtFilter.Text = text
+        f.cmdFind.PerformClick()
+        Assert.AreEqual("Ready.", f.lblStatus.Text)
+    End Sub
+
+    <Test>
+    Public Sub J43_ItemsListingFiltersAndExportsToExcel()
+        Items()
+        Dim f = Listing("R02")
+        Assert.AreEqual("Items Listing", f.Text)
+        Filter(f, "Keywords", "Contains", "tea")
+        Assert.AreEqual("T1,T2", Rows(f.lstFinder, "ItemID"))
+        Filter(f, "SRate", ">=", "150")
+        Assert.AreEqual("T2,C1", Rows(f.lstFinder, "ItemID"))
+
+        f.ExportToExcelToolStripMenuItem.PerformClick()
+        Dim sheet = Application.OpenForms.Cast(Of Form).Last(Function(x) x.Text = "Excel - Sheet1")
+        Dim g = sheet.Controls.OfType(Of DataGridView).Single()
+        Assert.AreEqual("ItemID", g(0, 0).Value)
+        Assert.AreEqual("T2", g(0, 1).Value)
+        Assert.AreEqual("C1", g(0, 2).Value)
+        Assert.AreEqual("Coffee", g(1, 2).Value)
+        sheet.Close()
+    End Sub
+
+    <Test>
+    Public Sub J44_UserSalesListing()
+        Items()
+        Exec("insert into MSale (DocId, BranchId, DocDate, UserName) values (1, 1, '2024-05-01', 'admin')")
+        Exec("insert into DSale (DocId, BranchId, ItemId, Qty, Rate, Amount, UserID) values (1, 1, 'T1', 2, 50, 100, 'ann')")
+        Exec("insert into DSale (DocId, BranchId, ItemId, Qty, Rate, Amount, UserID) values (1, 1, 'C1', 1, 200, 200, 'bob')")
+        Dim f = Listing("R06")
+        Assert.AreEqual("User Sales", f.Text)
+        Filter(f, "UserID", "=", "bob")
+        Assert.AreEqual("Coffee", Rows(f.lstFinder, "Descp"))
+    End Sub
+
+    <Test>
+    Public Sub J45_AuditLogListing()
+        Items()
+        Dim dt = DLPOS.MF.GetDataByItemID("C1")
+        dt.Rows(0)("SRate") = 210
+        DLPOS.MF.Save(dt)
+        Dim f = Listing("LOG")
+        Assert.AreEqual("Audit Logging", f.Text)
+        Filter(f, "PK", "=", "ItemID=C1")
+        Assert.AreEqual("200", Rows(f.lstFinder, "OldValue"))
+        Assert.AreEqual("210", Rows(f.lstFinder, "NewValue"))
+    End Sub
+
+    <Test>
+    Public Sub J53_FinderReturnsValuesAndCopies()
+        Items()
+        Dim b = Opened(Of frmBrandItems)("M11")
+        Dim copied As String = Nothing
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Dim f = Application.OpenForms.OfType(Of frmFinder).FirstOrDefault()
+                               If f Is Nothing OrElse Not f.Visible Then Exit Sub
+                               t.Stop()
+                               f.chkAutoRefresh.Checked = False
+                               Filter(f, "Descp", "Starts With", "Coff")
+                               f.CopyToolStripMenuItem.PerformClick()
+                               copied = Clipboard.GetText()
+                               f.btnSelect.PerformClick()
+                           End Sub
+        t.Start()
+        b.btnFind.PerformClick()
+        Assert.AreEqual("C1", b.ItemIDTextBox.Text)
+        Assert.AreEqual("Coffee", b.DescpTextBox.Text)
+        StringAssert.StartsWith("ItemID" & vbTab & "Descp" & vbTab & "SRate", copied)
+        StringAssert.Contains("C1" & vbTab & "Coffee" & vbTab & "200", copied)
+    End Sub
+
+    ' Keywords look through every text column; a column filter through that column only; the
+    ' second row is joined with AND.
+    <Test>
+    Public Sub J53_FinderFilterBuilding()
+        Items()
+        Exec("insert into mf (ItemID, Descp, SRate) values ('TEA9', 'Mug', 20)")
+        Dim f = Listing("R02")
+        Filter(f, "Keywords", "Contains", "tea")
+        Assert.AreEqual("T1,T2,TEA9", Rows(f.lstFinder, "ItemID"))
+        Filter(f, "Keywords", "Starts With", "tea")
+        Assert.AreEqual("T2,TEA9", Rows(f.lstFinder, "ItemID"))
+        Filter(f, "Keywords", "=", "coffee")
+        Assert.AreEqual("C1", Rows(f.lstFinder, "ItemID"))
+        Filter(f, "Descp", "Contains", "tea")
+        Assert.AreEqual("T1,T2", Rows(f.lstFinder, "ItemID"))
+        Filter(f, "Descp", "Starts With", "tea")
+        Assert.AreEqual("T2", Rows(f.lstFinder, "ItemID"))
+        Filter(f, "SRate", "<=", "50")
+        Assert.AreEqual("T1,TEA9", Rows(f.lstFinder, "ItemID"))
+        Filter(f, "SRate", "<>", "50")
+        Assert.AreEqual("T2,C1,TEA9", Rows(f.lstFinder, "ItemID"))
+        f.cboFilterBy1.SelectedItem = "SRate"
+        f.cboFilterType1.SelectedItem = ">="
+        f.txtFilter1.Text = "100"
+        Filter(f, "Keywords", "Contains", "tea")
+        Assert.AreEqual("T2", Rows(f.lstFinder, "ItemID"))
+    End Sub
+
+    <Test>
+    Public Sub J54_SqlConsoleRunsSelectAndNonQuery()
+        Assert.AreEqual("SM01 opened.", OpenTCode("SM01"))
+        Dim q = NorvaRix.My.MyProject.Forms.frmMain.picBG.Controls.OfType(Of ucQuery).Single()
+        q.txtSQL.Text = "insert into Brands (BrandID, BrandName) values (21, 'Query')"
+        q.btnExecNonQuery.PerformClick()
+        q.txtSQL.Text = "select BrandName from Brands where BrandID = 21"
+        q.btnExecute.PerformClick()
+        Assert.AreEqual("", q.txtMsg.Text)
+        Assert.AreEqual("Query", q.grdResult(0, 0).Value)
+    End Sub
+
+    <Test>
+    Public Sub J55_TableBrowserEditsAndSaves()
+        Exec("insert into Brands (BrandID, BrandName) values (30, 'Before')")
+        Assert.AreEqual("SM03 opened.", OpenTCode("SM03"))
+        Dim u = NorvaRix.My.MyProject.Forms.frmMain.picBG.Controls.OfType(Of ucTable).Single()
+        u.CreateControl()
+        u.txtTable.Text = "brands"
+        u.btnGet.PerformClick()
+        Assert.AreEqual("Brands", u.lstTable.SelectedValue)
+        u.btnRef.PerformClick()
+        Assert.AreEqual("Before", u.grdTable("BrandName", 0).Value)
+        u.chkAllowSave.Checked = True
+        CType(u.dataSource.Current, DataRowView)("BrandName") = "After"
+        u.dataSource.EndEdit()
+        u.btnSave.PerformClick()
+        Assert.AreEqual("After", Scalar("select BrandName from Brands where BrandID = 30"))
+    End Sub
+End Class
