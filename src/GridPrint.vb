@@ -23,15 +23,20 @@ Public Module GridPrint
     End Sub
 
     Private Sub PrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs)
+        ' Drawn in points (k points to the hundredth of an inch): Mono's printing draws text in
+        ' points whatever the page unit.
+        Const k As Single = 0.72F
+        e.Graphics.PageUnit = GraphicsUnit.Point
+        Dim m As New RectangleF(e.MarginBounds.X * k, e.MarginBounds.Y * k, e.MarginBounds.Width * k, e.MarginBounds.Height * k)
         Dim cols As List(Of DataGridViewColumn) = mGrid.Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible).OrderBy(Function(c) c.DisplayIndex).ToList()
-        Dim scale As Single = e.MarginBounds.Width / cols.Sum(Function(c) c.Width)
-        Dim rowH As Single = mGrid.Font.GetHeight(e.Graphics) + 4
-        Dim y As Single = e.MarginBounds.Top
-        e.Graphics.DrawString(mTitle, New Font(mGrid.Font.FontFamily, 14, FontStyle.Bold), Brushes.Black, e.MarginBounds.Left, y)
-        e.Graphics.DrawString(mSubTitle, mGrid.Font, Brushes.Black, e.MarginBounds.Left, y + 30)
-        y += 30 + rowH * 2
+        Dim scale As Single = m.Width / cols.Sum(Function(c) c.Width)
+        Dim rowH As Single = mGrid.Font.GetHeight(e.Graphics) + 3
+        Dim y As Single = m.Top
+        e.Graphics.DrawString(mTitle, New Font(mGrid.Font.FontFamily, 14, FontStyle.Bold), Brushes.Black, m.Left, y)
+        e.Graphics.DrawString(mSubTitle, mGrid.Font, Brushes.Black, m.Left, y + 22)
+        y += 22 + rowH * 2
         Dim drawRow = Sub(texts As List(Of String), f As Font)
-                          Dim x As Single = e.MarginBounds.Left
+                          Dim x As Single = m.Left
                           For i As Integer = 0 To cols.Count - 1
                               e.Graphics.DrawString(texts(i), f, Brushes.Black, New RectangleF(x, y, cols(i).Width * scale, rowH))
                               x += cols(i).Width * scale
@@ -39,7 +44,7 @@ Public Module GridPrint
                           y += rowH
                       End Sub
         drawRow(cols.Select(Function(c) c.HeaderText).ToList(), New Font(mGrid.Font, FontStyle.Bold))
-        Do While mRow < mGrid.Rows.Count AndAlso y + rowH <= e.MarginBounds.Bottom
+        Do While mRow < mGrid.Rows.Count AndAlso y + rowH <= m.Bottom
             If Not mGrid.Rows(mRow).IsNewRow Then drawRow(cols.Select(Function(c) CStr(mGrid.Rows(mRow).Cells(c.Index).FormattedValue)).ToList(), mGrid.Font)
             mRow += 1
         Loop

@@ -53,29 +53,33 @@ Public Module Printer
     End Sub
 
     Private Sub PrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs)
-        Dim y As Single = 10
+        ' Drawn in points (k points to the hundredth of an inch): Mono's printing draws text in
+        ' points whatever the page unit.
+        Const k As Single = 0.72F
+        e.Graphics.PageUnit = GraphicsUnit.Point
+        Dim y As Single = 10 * k
         Do While mIndex < mList.Count
             Dim line As PrintData = mList(mIndex)
             Dim cells() As String = If(line.StringValue, "").Split(";"c)
             Dim count As Integer = If(line.Images Is Nothing, Math.Min(cells.Length, line.ColumnWidth.Length), 0)
-            Dim h As Single = line.Height
+            Dim h As Single = line.Height * k
             For i As Integer = 0 To count - 1
-                h = Math.Max(h, e.Graphics.MeasureString(cells(i), line.Fnt, line.ColumnWidth(i)).Height)
+                h = Math.Max(h, e.Graphics.MeasureString(cells(i), line.Fnt, CInt(line.ColumnWidth(i) * k)).Height)
             Next
-            If y + h > e.PageBounds.Height AndAlso y > 10 Then
+            If y + h > e.PageBounds.Height * k AndAlso y > 10 * k Then
                 e.HasMorePages = True
                 Exit Sub
             End If
-            Dim x As Single = 10 + line.iLeft
+            Dim x As Single = (10 + line.iLeft) * k
             For i As Integer = 0 To count - 1
-                e.Graphics.DrawString(cells(i), line.Fnt, Brushes.Black, New RectangleF(x, y, line.ColumnWidth(i), h), If(line.CAlign Is Nothing, StringFormat.GenericDefault, line.CAlign(i)))
-                x += line.ColumnWidth(i)
+                e.Graphics.DrawString(cells(i), line.Fnt, Brushes.Black, New RectangleF(x, y, line.ColumnWidth(i) * k, h), If(line.CAlign Is Nothing, StringFormat.GenericDefault, line.CAlign(i)))
+                x += line.ColumnWidth(i) * k
             Next
             If line.Images IsNot Nothing Then
-                x += (ReceiptWidth - line.Width * line.Images.Length) / 2
+                x += (ReceiptWidth - line.Width * line.Images.Length) / 2 * k
                 For Each img As Image In line.Images
-                    e.Graphics.DrawImage(img, x, y, line.Width, line.Height)
-                    x += line.Width
+                    e.Graphics.DrawImage(img, x, y, line.Width * k, h)
+                    x += line.Width * k
                 Next
             End If
             y += h

@@ -89,8 +89,9 @@ Public Class LocalReport
     End Sub
 
     ''' <summary>
-    ''' Writes the page as a classic EMF (88-byte header, 600 device units an inch): the outer glyph
-    ''' contours filled black, then the holes filled white, each as one POLYPOLYGON16 record.
+    ''' Writes the page as a classic EMF (88-byte header, 600 device units an inch), with no pen:
+    ''' the outer glyph contours filled black, then the holes filled white, each as one
+    ''' POLYPOLYGON16 record.
     ''' </summary>
     Private Shared Sub WritePage(stream As Stream, page As GraphicsPath, pageW As Integer, pageH As Integer)
         Dim outers As New List(Of PointF()), holes As New List(Of PointF())
@@ -107,7 +108,8 @@ Public Class LocalReport
                 If Math.Sign(area(f)) = outerSign Then outers.Add(f) Else holes.Add(f)
             Next
         End If
-        Dim body As New MemoryStream, w As New BinaryWriter(body), records As Integer = 2
+        Dim body As New MemoryStream, w As New BinaryWriter(body), records As Integer = 3
+        w.Write(37) : w.Write(12) : w.Write(&H80000008UI) ' EMR_SELECTOBJECT: stock null pen (no outlines)
         For Each group In {Tuple.Create(&H80000004UI, outers), Tuple.Create(&H80000000UI, holes)}
             If group.Item2.Count = 0 Then Continue For
             w.Write(37) : w.Write(12) : w.Write(group.Item1) ' EMR_SELECTOBJECT: stock black / white brush
