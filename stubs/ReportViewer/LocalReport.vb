@@ -42,17 +42,27 @@ Public Class LocalReport
         Return name.Substring(name.LastIndexOf("."c) + 1) & String.Concat(Parameters.Select(Function(p) vbCrLf & p.Name & ": " & p.Value))
     End Function
 
+    ''' <summary>A data source's table as text (pictures as "[image]"), as the viewer and the pages show it.</summary>
+    Friend Shared Function TextTable(value As DataTable) As DataTable
+        Dim result As New DataTable
+        For Each c As DataColumn In value.Columns
+            result.Columns.Add(c.ColumnName)
+        Next
+        For Each dr As DataRow In value.Rows
+            result.Rows.Add(dr.ItemArray.Select(Function(v) If(TypeOf v Is Byte(), "[image]", v.ToString())).ToArray())
+        Next
+        Return result
+    End Function
+
     ''' <summary>Each data source as a table: its name, a column-name row and its rows, cells split by " | ".</summary>
     Private Function Lines() As List(Of String)
         Dim result As New List(Of String)
         For Each ds As ReportDataSource In DataSources
-            Dim dt As DataTable = ds.Value
+            Dim dt As DataTable = TextTable(ds.Value)
             result.Add(" ")
             result.Add(ds.Name)
             result.Add(String.Join(" | ", dt.Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName)))
-            For Each dr As DataRow In dt.Rows
-                result.Add(String.Join(" | ", dr.ItemArray.Select(Function(v) If(TypeOf v Is Byte(), "[image]", v.ToString()))))
-            Next
+            result.AddRange(dt.Rows.Cast(Of DataRow).Select(Function(dr) String.Join(" | ", dr.ItemArray)))
         Next
         Return result
     End Function

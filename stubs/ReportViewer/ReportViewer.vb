@@ -22,8 +22,8 @@ Public Class ReportViewer
         flow.Controls.Add(New Label With {.AutoSize = True, .Font = New Font(Font.FontFamily, 12, FontStyle.Bold), .Text = LocalReport.Heading()})
         For Each ds As ReportDataSource In LocalReport.DataSources
             flow.Controls.Add(New Label With {.AutoSize = True, .Text = ds.Name})
-            Dim grid As New DataGridView With {.DataSource = ds.Value, .ReadOnly = True, .AllowUserToAddRows = False, .RowHeadersVisible = False,
-                .Width = Math.Max(Width - 30, 300), .Height = 26 + 22 * CType(ds.Value, DataTable).Rows.Count}
+            Dim grid As New DataGridView With {.DataSource = LocalReport.TextTable(ds.Value), .ReadOnly = True, .AllowUserToAddRows = False, .RowHeadersVisible = False,
+                .Width = Math.Max(Width - 30, 300), .Height = 45 + 22 * CType(ds.Value, DataTable).Rows.Count}
             grid.RowTemplate.Height = 22
             flow.Controls.Add(grid)
         Next
