@@ -108,10 +108,24 @@ Partial Friend Class Session
     Public Sub ExecBatch(text As String, vars As Dictionary(Of String, Object), inProc As Boolean)
         Dim script = CType(Parse(text), TSqlScript)
         Dim ctx As New Ctx With {.Vars = vars, .InProc = inProc}
-        For Each b In script.Batches
-            ExecList(b.Statements, ctx)
-            If ctx.Returned Then Exit For
-        Next
+        Dim mark = Temps.Count
+        Try
+            For Each b In script.Batches
+                ExecList(b.Statements, ctx)
+                If ctx.Returned Then Exit For
+            Next
+        Finally
+            If inProc Then DropTemps(mark)
+        End Try
+    End Sub
+
+    ''' <summary>Temp tables made inside a procedure or dynamic SQL end with it.</summary>
+    Private Sub DropTemps(mark As Integer)
+        While Temps.Count > mark
+            Dim t = Temps(Temps.Count - 1)
+            Temps.RemoveAt(Temps.Count - 1)
+            Try : t.Key.Db.Exec("DROP TABLE IF EXISTS temp." & Q(t.Value)) : Catch : End Try
+        End While
     End Sub
 
     Private Sub DeclareTypes(decl As String, vars As Dictionary(Of String, Object))
@@ -545,11 +559,12 @@ Partial Friend Class Session
             End If
             ctx.Vars(pn) = Coerce(pp.DataType, v)
         Next
-        Dim saveNoCount = NoCount
+        Dim saveNoCount = NoCount, mark = Temps.Count
         Try
             ExecList(p.StatementList.Statements, ctx)
         Finally
             NoCount = saveNoCount
+            DropTemps(mark)
         End Try
         Return If(ctx.ReturnValue, 0L)
     End Function

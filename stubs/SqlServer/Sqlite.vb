@@ -176,6 +176,7 @@ Friend Class SqliteDb
     Public Function ErrMsg() As String
         Dim m = Str(sqlite3_errmsg(H)), i = m.IndexOf(": ")
         Dim arg = If(i > 0, m.Substring(i + 2), "")
+        If m.StartsWith("table ") AndAlso m.EndsWith(" already exists") Then Return "There is already an object named '" & m.Substring(6, m.Length - 21).Trim(Chr(34)) & "' in the database."
         If m.StartsWith("no such table") Then Return "Invalid object name '" & arg.Replace("main.", "") & "'."
         If m.StartsWith("no such column") Then Return "Invalid column name '" & arg.Split("."c).Last() & "'."
         If m.StartsWith("UNIQUE constraint failed") Then
