@@ -335,7 +335,7 @@ Partial Friend Class Session
         End If
         Dim sql As String
         Try
-            sql = Sq(s)
+            sql = Sq(s).TrimEnd().TrimEnd(";"c)
         Finally
             Skip.Clear()
         End Try

@@ -48,7 +48,7 @@ Partial Friend Class Session
     Private Function Gen(f As TSqlFragment, Optional omit As TSqlFragment = Nothing) As String
         Dim sb As New StringBuilder, i = f.FirstTokenIndex
         For Each k In Kids(f)
-            If k.FirstTokenIndex < i OrElse k.LastTokenIndex > f.LastTokenIndex Then Continue For
+            If k.FirstTokenIndex < i OrElse k.LastTokenIndex > f.LastTokenIndex OrElse Skip.Contains(k.FirstTokenIndex) Then Continue For
             Toks(sb, f, i, k.FirstTokenIndex - 1)
             If k IsNot omit Then sb.Append(Sq(k))
             i = k.LastTokenIndex + 1

@@ -115,6 +115,7 @@ Friend Class SqliteDb
     Public H As IntPtr
     Public Name As String
     Private Shared Keep As New List(Of Object)
+    Public Shared ReadOnly Debug As Boolean = Environment.GetEnvironmentVariable("SQLSERVER_STANDIN_DEBUG") = "1"
 
     Public Sub New(path As String, name As String)
         Me.Name = name
@@ -194,6 +195,7 @@ Friend Class SqliteDb
     Public Function Run(sql As String, vars As Dictionary(Of String, Object), Optional cols As List(Of ColInfo) = Nothing, Optional rows As List(Of Object()) = Nothing) As Integer
         Dim st As IntPtr, tail As IntPtr
         Dim b = U8(sql)
+        If Debug Then Console.Error.WriteLine("[" & Name & "] " & sql)
         If sqlite3_prepare_v2(H, b, b.Length, st, tail) <> 0 Then Throw New SqlError(ErrMsg())
         If st = IntPtr.Zero Then Return 0
         Try
