@@ -405,7 +405,7 @@ Friend Module Funcs
                 End Select
                 Return DtText(d)
             Case "tsql_datepart", "year", "month", "day"
-                Dim p As Object = If(name = "tsql_datepart", a(0), Left(name, 1))
+                Dim p As Object = If(name = "tsql_datepart", a(0), name)
                 Dim v = If(name = "tsql_datepart", a(1), a(0))
                 If v Is Nothing Then Return Nothing
                 Dim d = ToDt(v).Value
@@ -413,7 +413,7 @@ Friend Module Funcs
                     Case "y" : Return CLng(d.Year)
                     Case "q" : Return CLng((d.Month - 1) \ 3 + 1)
                     Case "m" : Return CLng(d.Month)
-                    Case "d" : Return CLng(If(LCase(p) Like "d*y*", d.DayOfYear, d.Day))
+                    Case "d" : Return CLng(If(LCase(p) = "dy" OrElse LCase(p) = "y" OrElse LCase(p) = "dayofyear", d.DayOfYear, d.Day))
                     Case "w" : Return CLng(Inv.Calendar.GetWeekOfYear(d, CalendarWeekRule.FirstDay, DayOfWeek.Sunday))
                     Case "dw" : Return CLng(d.DayOfWeek) + 1
                     Case "h" : Return CLng(d.Hour)
