@@ -290,6 +290,9 @@ Partial Friend Class Session
                 For Each cd In a.Definition.ColumnDefinitions
                     Cur.Db.Exec("ALTER TABLE " & TableName(a.SchemaObjectName) & " ADD COLUMN " & ColDef(cd, New List(Of String), Nothing))
                 Next
+                For Each dc In a.Definition.TableConstraints.OfType(Of DefaultConstraintDefinition)()
+                    If dc.Column IsNot Nothing Then PatchColumn(a.SchemaObjectName.BaseIdentifier.Value, dc.Column.Value, Nothing, Sq(dc.Expression))
+                Next
             Case TypeOf s Is AlterTableDropTableElementStatement
                 Dim a = CType(s, AlterTableDropTableElementStatement)
                 For Each el In a.AlterTableDropTableElements
@@ -639,18 +642,24 @@ Partial Friend Class Session
     End Function
 
     Private Sub AlterColumn(s As AlterTableAlterColumnStatement)
-        Dim tn = s.SchemaObjectName.BaseIdentifier.Value
+        If s.DataType IsNot Nothing Then PatchColumn(s.SchemaObjectName.BaseIdentifier.Value, s.ColumnIdentifier.Value, TypeText(s.DataType), Nothing)
+    End Sub
+
+    ''' <summary>Changes a column's declared type or default in the stored table definition (data stay as they are).</summary>
+    Private Sub PatchColumn(tn As String, col As String, newType As String, newDefault As String)
         Dim v As New Dictionary(Of String, Object) From {{"@t", tn}}
         Dim sql = CStr(Cur.Db.Scalar("SELECT sql FROM sqlite_master WHERE type = 'table' AND name = @t COLLATE NOCASE", v))
         If sql Is Nothing Then Throw New SqlError("Cannot find the object """ & tn & """ because it does not exist or you do not have permissions.", 4902)
-        If s.DataType Is Nothing Then Return
-        Dim col = s.ColumnIdentifier.Value
-        Dim rx As New Text.RegularExpressions.Regex("(""" & Text.RegularExpressions.Regex.Escape(col.Replace("""", """""")) & """ )([a-z0-9_]+)(\(-?\d+(,\d+)?\))?", Text.RegularExpressions.RegexOptions.IgnoreCase)
+        Dim rx As New Text.RegularExpressions.Regex("(""" & Text.RegularExpressions.Regex.Escape(col.Replace("""", """""")) & """ )([a-z0-9_]+(\(-?\d+(,\d+)?\))?)( COLLATE TSQL)?( NOT NULL)?", Text.RegularExpressions.RegexOptions.IgnoreCase)
         Dim m = rx.Match(sql)
         If Not m.Success Then Throw New SqlError("Invalid column name '" & col & "'.", 207)
-        Dim nt = TypeText(s.DataType)
-        If m.Groups(2).Value.ToLowerInvariant().EndsWith("_identity") Then nt = Funcs.TypeBase(nt) & "_identity" & If(nt.Contains("("), nt.Substring(nt.IndexOf("("c)), "")
-        sql = sql.Substring(0, m.Index) & m.Groups(1).Value & nt & sql.Substring(m.Index + m.Length)
+        Dim nt = m.Groups(2).Value, rest = m.Groups(6).Value
+        If newType IsNot Nothing Then
+            nt = newType
+            If m.Groups(2).Value.ToLowerInvariant().Contains("_identity") Then nt = Funcs.TypeBase(nt) & "_identity" & If(nt.Contains("("), nt.Substring(nt.IndexOf("("c)), "")
+        End If
+        If newDefault IsNot Nothing Then rest &= " DEFAULT (" & newDefault & ")"
+        sql = sql.Substring(0, m.Index) & m.Groups(1).Value & nt & If(IsTextType(nt), " COLLATE TSQL", "") & rest & sql.Substring(m.Index + m.Length)
         v("@s") = sql
         Dim ver = CLng(Cur.Db.Scalar("PRAGMA schema_version"))
         Cur.Db.Exec("PRAGMA writable_schema = ON")

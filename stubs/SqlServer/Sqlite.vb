@@ -128,7 +128,8 @@ Friend Class SqliteDb
             Dim fname = f
             Dim cb As FuncCb = Sub(ctx, n, args) CallFunc(fname, ctx, n, args)
             Keep.Add(cb)
-            sqlite3_create_function_v2(H, U8(fname), -1, 1, IntPtr.Zero, cb, IntPtr.Zero, IntPtr.Zero, IntPtr.Zero)
+            Dim flags = If(fname = "tsql_getdate" OrElse fname = "getutcdate" OrElse fname = "newid", 1, &H801)
+            sqlite3_create_function_v2(H, U8(fname), -1, flags, IntPtr.Zero, cb, IntPtr.Zero, IntPtr.Zero, IntPtr.Zero)
         Next
     End Sub
 
