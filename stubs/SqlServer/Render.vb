@@ -64,6 +64,7 @@ Partial Friend Class Session
             Dim t = ts(i)
             Select Case t.TokenType
                 Case TSqlTokenType.SingleLineComment, TSqlTokenType.MultilineComment : sb.Append(" ")
+                Case TSqlTokenType.Exists : sb.Append(" ") ' ExistsPredicate starts after its keyword and writes it itself
                 Case TSqlTokenType.QuotedIdentifier : sb.Append(Q(t.Text.Substring(1, t.Text.Length - 2).Replace("]]", "]")))
                 Case TSqlTokenType.UnicodeStringLiteral : sb.Append(t.Text.Substring(1))
                 Case TSqlTokenType.Variable : sb.Append(t.Text.ToLowerInvariant())
@@ -157,6 +158,7 @@ Partial Friend Class Session
                 If qs.TopRowFilter Is Nothing Then Return Gen(f)
                 Return Gen(f, qs.TopRowFilter) & " LIMIT " & Sq(qs.TopRowFilter.Expression)
             Case TypeOf f Is TopRowFilter : Return ""
+            Case TypeOf f Is ExistsPredicate : Return "EXISTS " & Sq(CType(f, ExistsPredicate).Subquery)
             Case TypeOf f Is ExpressionWithSortOrder
                 Dim e = CType(f, ExpressionWithSortOrder)
                 Return Sq(e.Expression) & " COLLATE TSQL" & If(e.SortOrder = SortOrder.Descending, " DESC", "")
