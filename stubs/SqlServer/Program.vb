@@ -333,7 +333,7 @@ Partial Friend Class Session
             Case &HF1
                 If r.ReadByte() <> 0 Then Throw New SqlError("XML schema collections are not supported")
                 Dim b = ReadPlp(r)
-                Return If(b Is Nothing, Nothing, Encoding.Unicode.GetString(b))
+                Return If(b Is Nothing, Nothing, Encoding.Unicode.GetString(b).TrimStart(ChrW(&HFEFF)))
         End Select
         Throw New SqlError("Parameter type 0x" & Hex(t) & " is not supported by the SQL Server stand-in")
     End Function
