@@ -53,7 +53,6 @@ Module modMain
             frmMain.picBG.Controls.Add(o)
             o.Dock = DockStyle.Fill
         Else
-            If code = "CS02" Then o.txtUser.Text = mSession.UserID
             o.Show()
             o.Activate()
         End If
