@@ -53,6 +53,7 @@ Public Class frmExport
 		' still Nothing.
 		Dim beganTran As Boolean = False
 		Try
+			If ERP.GetData("select * from sysobjects where name='sp_Update_POS_Sales' and xtype='p'").Rows.Count = 0 Then ERP.ExecuteNonQuery(UpdatePOS_Script)
 			sqlcn.Open()
 			sqltran = sqlcn.BeginTransaction
 			beganTran = True
