@@ -115,6 +115,7 @@ Friend Class SqliteDb
     Public H As IntPtr
     Public Name As String
     Private Shared Keep As New List(Of Object)
+    Public Shared ReadOnly Debug As Boolean = Environment.GetEnvironmentVariable("SQLSERVER_STANDIN_DEBUG") = "1"
 
     Public Sub New(path As String, name As String)
         Me.Name = name
@@ -176,6 +177,7 @@ Friend Class SqliteDb
     Public Function ErrMsg() As String
         Dim m = Str(sqlite3_errmsg(H)), i = m.IndexOf(": ")
         Dim arg = If(i > 0, m.Substring(i + 2), "")
+        If m.StartsWith("table ") AndAlso m.EndsWith(" already exists") Then Return "There is already an object named '" & m.Substring(6, m.Length - 21).Trim(Chr(34)) & "' in the database."
         If m.StartsWith("no such table") Then Return "Invalid object name '" & arg.Replace("main.", "") & "'."
         If m.StartsWith("no such column") Then Return "Invalid column name '" & arg.Split("."c).Last() & "'."
         If m.StartsWith("UNIQUE constraint failed") Then
@@ -193,6 +195,7 @@ Friend Class SqliteDb
     Public Function Run(sql As String, vars As Dictionary(Of String, Object), Optional cols As List(Of ColInfo) = Nothing, Optional rows As List(Of Object()) = Nothing) As Integer
         Dim st As IntPtr, tail As IntPtr
         Dim b = U8(sql)
+        If Debug Then Console.Error.WriteLine("[" & Name & "] " & sql)
         If sqlite3_prepare_v2(H, b, b.Length, st, tail) <> 0 Then Throw New SqlError(ErrMsg())
         If st = IntPtr.Zero Then Return 0
         Try
