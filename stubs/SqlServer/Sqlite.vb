@@ -128,7 +128,8 @@ Friend Class SqliteDb
             Dim fname = f
             Dim cb As FuncCb = Sub(ctx, n, args) CallFunc(fname, ctx, n, args)
             Keep.Add(cb)
-            sqlite3_create_function_v2(H, U8(fname), -1, 1, IntPtr.Zero, cb, IntPtr.Zero, IntPtr.Zero, IntPtr.Zero)
+            Dim flags = If(fname = "tsql_getdate" OrElse fname = "getutcdate" OrElse fname = "newid", 1, &H801)
+            sqlite3_create_function_v2(H, U8(fname), -1, flags, IntPtr.Zero, cb, IntPtr.Zero, IntPtr.Zero, IntPtr.Zero)
         Next
     End Sub
 
@@ -405,7 +406,7 @@ Friend Module Funcs
                 End Select
                 Return DtText(d)
             Case "tsql_datepart", "year", "month", "day"
-                Dim p As Object = If(name = "tsql_datepart", a(0), Left(name, 1))
+                Dim p As Object = If(name = "tsql_datepart", a(0), name)
                 Dim v = If(name = "tsql_datepart", a(1), a(0))
                 If v Is Nothing Then Return Nothing
                 Dim d = ToDt(v).Value
@@ -413,7 +414,7 @@ Friend Module Funcs
                     Case "y" : Return CLng(d.Year)
                     Case "q" : Return CLng((d.Month - 1) \ 3 + 1)
                     Case "m" : Return CLng(d.Month)
-                    Case "d" : Return CLng(If(LCase(p) Like "d*y*", d.DayOfYear, d.Day))
+                    Case "d" : Return CLng(If(LCase(p) = "dy" OrElse LCase(p) = "y" OrElse LCase(p) = "dayofyear", d.DayOfYear, d.Day))
                     Case "w" : Return CLng(Inv.Calendar.GetWeekOfYear(d, CalendarWeekRule.FirstDay, DayOfWeek.Sunday))
                     Case "dw" : Return CLng(d.DayOfWeek) + 1
                     Case "h" : Return CLng(d.Hour)
