@@ -69,6 +69,8 @@ Public Class BackOfficeTests
                                        Assert.AreEqual("Import from DorroLor", frm.Text)
                                        frm.lstPriceList.SelectedValue = "RET"
                                        frm.dtpDate.Checked = False
+                                       frm.dtpDate.Value = frm.dtpDate.Value.AddDays(-1)
+                                       Assert.IsTrue(frm.chkDeleteItems.Enabled, "no date filter allows delete-all")
                                        frm.chkDeleteItems.Checked = True
                                        frm.chkStock.Checked = True
                                    End Sub))
