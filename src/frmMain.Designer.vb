@@ -99,6 +99,7 @@ Partial Class frmMain
         Me.txtTCode.Font = New System.Drawing.Font("Segoe UI", 9.0!)
         Me.txtTCode.Name = "txtTCode"
         Me.txtTCode.Size = New System.Drawing.Size(100, 25)
+        Me.txtTCode.TextBox.MinimumSize = Me.txtTCode.Size ' Mono sizes a tool strip text box to its text
         '
         'btnOk
         '
@@ -403,7 +404,7 @@ Partial Class frmMain
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.lblUser.BackColor = System.Drawing.SystemColors.Highlight
         Me.lblUser.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblUser.ForeColor = System.Drawing.Color.Transparent
+        Me.lblUser.ForeColor = System.Drawing.Color.White
         Me.lblUser.Location = New System.Drawing.Point(6, 245)
         Me.lblUser.Name = "lblUser"
         Me.lblUser.Size = New System.Drawing.Size(174, 86)
