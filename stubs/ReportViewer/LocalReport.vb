@@ -42,17 +42,27 @@ Public Class LocalReport
         Return name.Substring(name.LastIndexOf("."c) + 1) & String.Concat(Parameters.Select(Function(p) vbCrLf & p.Name & ": " & p.Value))
     End Function
 
+    ''' <summary>A data source's table as text (pictures as "[image]"), as the viewer and the pages show it.</summary>
+    Friend Shared Function TextTable(value As DataTable) As DataTable
+        Dim result As New DataTable
+        For Each c As DataColumn In value.Columns
+            result.Columns.Add(c.ColumnName)
+        Next
+        For Each dr As DataRow In value.Rows
+            result.Rows.Add(dr.ItemArray.Select(Function(v) If(TypeOf v Is Byte(), "[image]", v.ToString())).ToArray())
+        Next
+        Return result
+    End Function
+
     ''' <summary>Each data source as a table: its name, a column-name row and its rows, cells split by " | ".</summary>
     Private Function Lines() As List(Of String)
         Dim result As New List(Of String)
         For Each ds As ReportDataSource In DataSources
-            Dim dt As DataTable = ds.Value
+            Dim dt As DataTable = TextTable(ds.Value)
             result.Add(" ")
             result.Add(ds.Name)
             result.Add(String.Join(" | ", dt.Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName)))
-            For Each dr As DataRow In dt.Rows
-                result.Add(String.Join(" | ", dr.ItemArray.Select(Function(v) If(TypeOf v Is Byte(), "[image]", v.ToString()))))
-            Next
+            result.AddRange(dt.Rows.Cast(Of DataRow).Select(Function(dr) String.Join(" | ", dr.ItemArray)))
         Next
         Return result
     End Function
@@ -89,8 +99,9 @@ Public Class LocalReport
     End Sub
 
     ''' <summary>
-    ''' Writes the page as a classic EMF (88-byte header, 600 device units an inch): the outer glyph
-    ''' contours filled black, then the holes filled white, each as one POLYPOLYGON16 record.
+    ''' Writes the page as a classic EMF (88-byte header, 600 device units an inch), with no pen:
+    ''' the outer glyph contours filled black, then the holes filled white, each as one
+    ''' POLYPOLYGON16 record.
     ''' </summary>
     Private Shared Sub WritePage(stream As Stream, page As GraphicsPath, pageW As Integer, pageH As Integer)
         Dim outers As New List(Of PointF()), holes As New List(Of PointF())
@@ -107,7 +118,8 @@ Public Class LocalReport
                 If Math.Sign(area(f)) = outerSign Then outers.Add(f) Else holes.Add(f)
             Next
         End If
-        Dim body As New MemoryStream, w As New BinaryWriter(body), records As Integer = 2
+        Dim body As New MemoryStream, w As New BinaryWriter(body), records As Integer = 3
+        w.Write(37) : w.Write(12) : w.Write(&H80000008UI) ' EMR_SELECTOBJECT: stock null pen (no outlines)
         For Each group In {Tuple.Create(&H80000004UI, outers), Tuple.Create(&H80000000UI, holes)}
             If group.Item2.Count = 0 Then Continue For
             w.Write(37) : w.Write(12) : w.Write(group.Item1) ' EMR_SELECTOBJECT: stock black / white brush
