@@ -569,18 +569,22 @@ Public Class Common
         End Try
         Return IsMenuValid
     End Function
+    ' The visible column after index i (-1: the first); Mono's GetFirstColumn/GetNextColumn return Nothing.
+    Private Shared Function NextVisibleColumn(dgv As DataGridView, i As Integer) As DataGridViewColumn
+        Return dgv.Columns.Cast(Of DataGridViewColumn).FirstOrDefault(Function(c) c.Visible And c.Index > i)
+    End Function
     Public Shared Sub CopyDataGridViewToClipboard(ByRef dgv As DataGridView)
         On Error Resume Next
         'String to hold the final formatted string
         Dim sDataToCopy As String = ""
         'Get the first visible column
-        Dim firstColumn As System.Windows.Forms.DataGridViewColumn = dgv.Columns.GetFirstColumn(DataGridViewElementStates.Visible)
+        Dim firstColumn As System.Windows.Forms.DataGridViewColumn = NextVisibleColumn(dgv, -1)
         'Loop through the Columns of DataGridView
         Do
             'Add each column name to a tab delimited string
             sDataToCopy = sDataToCopy + firstColumn.HeaderText + vbTab
             'Get Next Column
-            firstColumn = dgv.Columns.GetNextColumn(firstColumn, DataGridViewElementStates.Visible, DataGridViewElementStates.None)
+            firstColumn = NextVisibleColumn(dgv, firstColumn.Index)
         Loop While Not firstColumn Is Nothing
 
         'Remove the last tab from the header string
@@ -590,7 +594,7 @@ Public Class Common
         ' Loop through each row in the DataGridView
         For Each dataGridViewRow As DataGridViewRow In dgv.Rows
             ' Get the first column again
-            firstColumn = dgv.Columns.GetFirstColumn(DataGridViewElementStates.Visible)
+            firstColumn = NextVisibleColumn(dgv, -1)
             ' Do a loop on each visible columns and add the row data to the previously added column names.
             Do
                 If Not dataGridViewRow.Cells(firstColumn.Index).Value Is Nothing Then
@@ -599,7 +603,7 @@ Public Class Common
                 'Add a tab at the end of each cell
                 sDataToCopy = sDataToCopy + vbTab
                 'Get next column
-                firstColumn = dgv.Columns.GetNextColumn(firstColumn, DataGridViewElementStates.Visible, DataGridViewElementStates.None)
+                firstColumn = NextVisibleColumn(dgv, firstColumn.Index)
             Loop While Not firstColumn Is Nothing
             'Remove the last tab from the row string
             sDataToCopy = sDataToCopy.Substring(0, sDataToCopy.Length - 1)

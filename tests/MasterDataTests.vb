@@ -6,17 +6,21 @@ Imports NorvaRix
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
 Public Class MasterDataTests
     Private db As String
+    Private boxes As MsgBoxes
 
     <SetUp>
     Public Sub Setup()
         db = TestDb.Open("md")
+        boxes = New MsgBoxes()
     End Sub
 
     <TearDown>
     Public Sub CloseForms()
         For Each f In Application.OpenForms.Cast(Of Form).ToList()
-            If f.Visible Then f.Close()
+            If TypeOf f Is frmMain Then f.Hide() Else If f.Visible Then f.Close()
         Next
+        boxes.Dispose()
+        Assert.IsEmpty(boxes.Texts, "message boxes")
     End Sub
 
     Private Function Scalar(sql As String) As Object
@@ -92,18 +96,23 @@ Public Class MasterDataTests
         Assert.AreEqual(7, Scalar("select BrandID from BrandItems where ItemID = 'B1' and Commission = 2.5"))
     End Sub
 
+    ' A row is added with the navigator, typed into the grid, and left for another row.
     <Test>
     Public Sub J34_TableEditorAddsRows()
+        Exec("insert into Brands (BrandID, BrandName) values (1, 'First')")
+        Exec("insert into users (UserID, UserName) values ('S0', 'First')")
         For Each t In {({"M04", "Brands", "5", "Zeta"}), ({"M10", "users", "S1", "Sam"})}
             Dim f = Opened(Of frmData)(t(0))
-            Dim bs As BindingSource = f.grdData.DataSource
-            Dim r As DataRowView = bs.AddNew()
-            r(0) = t(2)
-            r(1) = t(3)
-            bs.EndEdit()
+            f.BindingNavigatorAddNewItem.PerformClick()
+            f.grdData.CurrentCell = f.grdData(0, 1)
+            Dim r = f.grdData.Rows(1)
+            r.Cells(0).Value = t(2)
+            r.Cells(1).Value = t(3)
+            f.grdData.CurrentCell = f.grdData(0, 0)
             f.btnSave.PerformClick()
             Assert.AreEqual("Data has been saved successfully.", f.sBar.Text)
-            Assert.AreEqual(t(3), Scalar("select " & CType(bs.DataSource, DataTable).Columns(1).ColumnName & " from " & t(1) & " where " & CType(bs.DataSource, DataTable).Columns(0).ColumnName & " = '" & t(2) & "'"))
+            Dim cols = f.grdData.Columns
+            Assert.AreEqual(t(3), Scalar("select " & cols(1).Name & " from " & t(1) & " where " & cols(0).Name & " = '" & t(2) & "'"))
         Next
     End Sub
 
@@ -261,11 +270,12 @@ Public Class MasterDataTests
     <Test>
     Public Sub J55_TableBrowserEditsAndSaves()
         Exec("insert into Brands (BrandID, BrandName) values (30, 'Before')")
+        NorvaRix.My.MyProject.Forms.frmMain.Show()
         Assert.AreEqual("SM03 opened.", OpenTCode("SM03"))
         Dim u = NorvaRix.My.MyProject.Forms.frmMain.picBG.Controls.OfType(Of ucTable).Single()
-        u.CreateControl()
         u.txtTable.Text = "brands"
         u.btnGet.PerformClick()
+        u.lstTable.SelectedIndex = 0
         Assert.AreEqual("Brands", u.lstTable.SelectedValue)
         u.btnRef.PerformClick()
         Assert.AreEqual("Before", u.grdTable("BrandName", 0).Value)
