@@ -1,0 +1,75 @@
+' J2 log in, J3 change password, J15 log out entry, J49 users/roles/rights, J50 password policy.
+<TestFixture, Apartment(Threading.ApartmentState.STA)>
+Public Class SecurityTests
+    <Test>
+    Public Sub FirstLoginCreatesSecurityTablesAndAdmin()
+        TestDb.Open()
+        Assert.IsTrue(NorvaRix.mSecurity.IsAdminUser("admin"))
+        Assert.AreEqual("admin", NorvaRix.mSecurity.GetPassword("admin"))
+    End Sub
+
+    <Test>
+    Public Sub UnknownUserWrongPasswordAndLockedUserAreRefused()
+        TestDb.Open()
+        NorvaRix.mSecurity.AddUser("clerk", "Clerk", "pw")
+        NorvaRix.mSecurity.LockUser("clerk", 1)
+        Using boxes As New MsgBoxes(DialogResult.OK)
+            Assert.IsFalse(New NorvaRix.User().Login("nobody", "x"))
+            Assert.IsFalse(New NorvaRix.User().Login("admin", "x"))
+            Assert.IsFalse(New NorvaRix.User().Login("clerk", "pw"))
+            CollectionAssert.AreEqual({"User does not exit.", "Invalid password entered.", "User has been locked out."}, boxes.Texts)
+        End Using
+    End Sub
+
+    <Test>
+    Public Sub PolicyRefusesShortPasswordThenChangeIsStored()
+        TestDb.Open()
+        Dim options As New NorvaRix.frmPswdOptions
+        options.Show()
+        options.txtLength.Text = "6" : options.txtUpper.Text = "1" : options.txtLower.Text = "0" : options.txtNumbers.Text = "1"
+        options.txtSpecial.Text = "0" : options.txtExpiry.Text = "30" : options.txtLock.Text = "3"
+        Using boxes As New MsgBoxes(DialogResult.OK)
+            options.btnSave.PerformClick()
+            options.Close()
+            Dim f As New NorvaRix.frmChangePswd
+            f.Show()
+            NorvaRix.PasswordMustChanged = True
+            f.txtPswd.Text = "admin" : f.txtNew.Text = "Ab1" : f.txtConfirm.Text = "Ab1"
+            f.btnOK.PerformClick()
+            StringAssert.StartsWith("Password must have at least 6", boxes.Texts.Last)
+            Assert.IsTrue(NorvaRix.PasswordMustChanged)
+            f.txtNew.Text = "Abcdef1" : f.txtConfirm.Text = "Abcdef1"
+            f.btnOK.PerformClick()
+        End Using
+        Assert.IsFalse(NorvaRix.PasswordMustChanged)
+        Assert.AreEqual("Abcdef1", NorvaRix.mSecurity.GetPassword("admin"))
+    End Sub
+
+    <Test>
+    Public Sub LogInAndOutEntriesAreWritten()
+        TestDb.Open()
+        NorvaRix.mSecurity.AddUserLog("admin", "Log Out")
+        Assert.AreEqual(1, NorvaRix.mSession.GetData("select * from SUserLog where Action='Log Out' and UserID='admin'").Rows.Count)
+    End Sub
+
+    <Test>
+    Public Sub RoleHoldsObjectAndAdminPassesAll()
+        TestDb.Open()
+        NorvaRix.mSecurity.AddUser("clerk", "Clerk", "pw")
+        NorvaRix.mSession.ExecuteNonQuery("insert into sroles (rolename) values ('Cashier')")
+        Dim role As Integer = NorvaRix.mSession.GetData("select RoleID from SRoles").Rows(0)(0)
+        NorvaRix.mSecurity.RoleTranAdd(role, " s01")
+        NorvaRix.mSecurity.RoleTranAdd(role, "S01")
+        NorvaRix.mSecurity.RoleUserAdd(role, "clerk")
+        Assert.AreEqual(1, NorvaRix.mSecurity.GetAuthDataN("clerk").Rows.Count)
+        Dim clerk As New NorvaRix.User
+        Assert.IsTrue(clerk.Login("clerk", "pw"))
+        Dim rights As New NorvaRix.Security(clerk)
+        Assert.IsTrue(rights.CheckRights("S01"))
+        Assert.IsFalse(rights.CheckRights("S02"))
+        NorvaRix.mSecurity.UserAdminAdd("clerk")
+        Assert.IsTrue(rights.CheckRights("S02"))
+        NorvaRix.mSecurity.DeleteUser("clerk")
+        Assert.AreEqual(0, NorvaRix.mSession.GetUser("clerk").Rows.Count)
+    End Sub
+End Class
