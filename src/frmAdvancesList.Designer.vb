@@ -239,7 +239,7 @@ Partial Class frmAdvancesList
         '
         'Type
         '
-        Me.Type.DataPropertyName = "stype"
+        Me.Type.DataPropertyName = "type"
         Me.Type.HeaderText = "Type"
         Me.Type.Name = "Type"
         Me.Type.ReadOnly = True
@@ -316,7 +316,7 @@ Partial Class frmAdvancesList
         '
         'Username
         '
-        Me.Username.DataPropertyName = "usrename"
+        Me.Username.DataPropertyName = "username"
         Me.Username.HeaderText = "User"
         Me.Username.Name = "Username"
         Me.Username.ReadOnly = True
