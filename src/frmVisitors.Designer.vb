@@ -159,6 +159,7 @@ Partial Class frmVisitors
         'VisitorsDataGridView
         '
         Me.VisitorsDataGridView.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.VisitorsDataGridView.AllowUserToAddRows = False
         Me.VisitorsDataGridView.Dock = System.Windows.Forms.DockStyle.Fill
         Me.VisitorsDataGridView.Location = New System.Drawing.Point(0, 25)
         Me.VisitorsDataGridView.Name = "VisitorsDataGridView"

@@ -63,13 +63,13 @@ Public Class SalesTests
         Return Application.OpenForms.OfType(Of T).Last()
     End Function
 
-    ' Types into a grid cell (row -1: the new row) and presses Enter: a new row's edit ends and the
-    ' grid goes on to the next new row; on another row the cell goes down a row.
+    ' Types into a grid cell (row -1: the new row) and presses Enter: the cell goes down a row, or
+    ' the edit ends on the last row (the grid goes on to the next new row after a new row's edit).
     Private Sub Type(g As DataGridView, row As Integer, col As String, text As String)
         g.CurrentCell = g.Rows(If(row < 0, g.NewRowIndex, row)).Cells(col)
         g.BeginEdit(True)
         g.EditingControl.Text = text
-        If row < 0 Then g.EndEdit() Else g.CurrentCell = g.Rows(row + 1).Cells(col)
+        If row < 0 OrElse row = g.RowCount - 1 Then g.EndEdit() Else g.CurrentCell = g.Rows(row + 1).Cells(col)
     End Sub
 
     ' Answers the brand-rate prompt (an input box titled "Rate") with the rate.
@@ -224,7 +224,8 @@ Public Class SalesTests
     <Test>
     Public Sub J31_VisitorSaved()
         Dim f = Opened(Of frmVisitors)("V01")
-        Type(f.VisitorsDataGridView, -1, "VisitorName", "Ann")
+        f.BindingNavigatorAddNewItem.PerformClick()
+        Type(f.VisitorsDataGridView, 0, "VisitorName", "Ann")
         Type(f.VisitorsDataGridView, 0, "Contact", "0300")
         f.VisitorsBindingNavigatorSaveItem.PerformClick()
         Assert.AreEqual("Ann|0300", Rows("select VisitorName, Contact from visitors"))
