@@ -223,6 +223,7 @@ Partial Class frmData
             Or System.Windows.Forms.AnchorStyles.Right, System.Windows.Forms.AnchorStyles)
         Me.grdData.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.grdData.Location = New System.Drawing.Point(12, 40)
+        Me.grdData.AllowUserToAddRows = False
         Me.grdData.Name = "grdData"
         Me.grdData.NextCellOnEnter = True
         Me.grdData.Size = New System.Drawing.Size(665, 311)
