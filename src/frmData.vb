@@ -32,8 +32,9 @@ Public Class frmData
 
         Try
             ' Moving focus off the grid first lets an open cell edit commit to the bound row
-            ' before it is saved.
+            ' before it is saved; EndEdit commits a row still being added (Mono's grid does not).
             txtFind.Focus()
+            bs.EndEdit()
             data.Save(bs.DataSource)
             sBar.Text = "Data has been saved successfully."
         Catch ex As Exception
