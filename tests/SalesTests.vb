@@ -72,7 +72,8 @@ Public Class SalesTests
         If row < 0 OrElse row = g.RowCount - 1 Then g.EndEdit() Else g.CurrentCell = g.Rows(row + 1).Cells(col)
     End Sub
 
-    ' Answers the brand-rate prompt (an input box titled "Rate") with the rate.
+    ' Scans a barcode into the new row; a brand item's rate prompt (an input box titled "Rate") is
+    ' answered with brandRate.
     Private Sub Scan(f As frmSales, barcode As String, Optional brandRate As String = Nothing)
         Dim watch As New Timer With {.Interval = 100}
         AddHandler watch.Tick, Sub()
