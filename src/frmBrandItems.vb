@@ -6,7 +6,7 @@ Public Class frmBrandItems
         Try
             ' Validate and EndEdit push the value still being typed into the current row, so it
             ' reaches the table before it is saved.
-            Me.Validate()
+            Me.SelectNextControl(Me.ActiveControl, True, True, True, True) ' Mono leaves Validate unimplemented: leaving the box validates it.
             Me.BrandItemsBindingSource.EndEdit()
             Dim MyTable As New DataTable
             MyTable = BrandItemsBindingSource.DataSource

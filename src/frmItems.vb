@@ -4,7 +4,7 @@ Public Class frmItems
         Try
             ' Validate pushes the focused box's edit into the row and EndEdit commits it before
             ' saving.
-            Me.Validate()
+            Me.SelectNextControl(Me.ActiveControl, True, True, True, True) ' Mono leaves Validate unimplemented: leaving the box validates it.
             Me.MFBindingSource.EndEdit()
             Dim dt As New DataTable
             dt = MFBindingSource.DataSource

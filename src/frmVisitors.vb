@@ -4,7 +4,7 @@ Public Class frmVisitors
         Try
             ' Validate and EndEdit push the cell and row still being edited into the table, so the
             ' last change is not left out of the save.
-            Me.Validate()
+            Me.SelectNextControl(Me.ActiveControl, True, True, True, True) ' Mono leaves Validate unimplemented: leaving the box validates it.
             Me.VisitorsBindingSource.EndEdit()
             Dim DT As New DataTable
             ' This is the table assigned in Load.

@@ -75,7 +75,13 @@ Public Class MasterDataTests
         f.txtFind.Text = "green"
         f.btnFind.PerformClick()
         Assert.AreEqual(1, f.MFBindingSource.Count)
-        Type(f.DescpTextBox, "Black tea")
+        ' The edit is still in the focused box when Save is pressed.
+        f.Activate()
+        f.DescpTextBox.Focus()
+        For i = 1 To 10
+            Application.DoEvents()
+        Next
+        f.DescpTextBox.Text = "Black tea"
         f.MFBindingNavigatorSaveItem.PerformClick()
         Assert.AreEqual("Black tea", Scalar("select Descp from mf where ItemID = 'IT1'"))
         Assert.AreEqual(1, Scalar("select count(*) from AuditLog where PK = 'ItemID=IT1' and LogType = 'U' and ColumnName = 'Descp' and OldValue = 'Green tea' and NewValue = 'Black tea'"))
