@@ -53,7 +53,7 @@ Public Class MyXml
                     Case "System.Boolean"
                         pl.SetValue(SetupInfo, Convert.ToBoolean(nodes.Item(0).InnerXml))
                     Case Else
-                        pl.SetValue(SetupInfo, nodes.Item(0).InnerXml)
+                        pl.SetValue(SetupInfo, nodes.Item(0).InnerText)
                 End Select
             End If
         Next
