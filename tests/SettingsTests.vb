@@ -21,6 +21,7 @@ Public Class SettingsTests
         Return t
     End Function
 
+    ''' <summary>Clicks a link as the mouse does (LinkLabel has no PerformClick).</summary>
     Private Shared Sub Click(link As LinkLabel)
         GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(link, {New LinkLabelLinkClickedEventArgs(link.Links(0))})
     End Sub
