@@ -13,7 +13,7 @@ source stubs/services.sh "$data/sql"
 trap 'kill $(jobs -p) 2>/dev/null' EXIT
 runner="$(dotnet msbuild tests/NorvaRix.Tests.vbproj -t:RunnerPath -nologo -v:m | tr -d ' ')"
 set +e
-(cd "$data" && mono "$runner" "$root/tests/bin/Release/NorvaRix.Tests.dll" --noresult --noheader) | tee "$data/out.txt"
+(cd "$data" && mono "$runner" "$root/tests/bin/Release/NorvaRix.Tests.dll" --noresult --noheader --inprocess) | tee "$data/out.txt"
 rc=${PIPESTATUS[0]}
 sed -n 's/.*Test Count: [0-9]*, Passed: \([0-9]*\), Failed: \([0-9]*\).*/\1 passed, \2 failed/p' "$data/out.txt"
 exit $rc
