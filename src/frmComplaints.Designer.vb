@@ -451,6 +451,7 @@ Partial Class frmComplaints
             Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.ComplaintsDataGridView.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.ComplaintsDataGridView.AllowUserToAddRows = False
         Me.ComplaintsDataGridView.Location = New System.Drawing.Point(25, 21)
         Me.ComplaintsDataGridView.Name = "ComplaintsDataGridView"
         Me.ComplaintsDataGridView.Size = New System.Drawing.Size(780, 374)
