@@ -6,7 +6,7 @@ root="$(cd "$(dirname "$0")" && pwd)"
 cd "$root"
 dotnet build -c Release -nologo -v:q src/NorvaRix.vbproj
 dotnet build -c Release -nologo -v:q stubs/FBR/FBR.vbproj
-[ -d stubs/SqlServer ] && dotnet build -c Release -nologo -v:q stubs/SqlServer/SqlServer.vbproj
+dotnet build -c Release -nologo -v:q stubs/SqlServer/SqlServer.vbproj
 export PATH="$root/stubs/Calculator:$PATH"
 source stubs/services.sh "$root/run/data"
 cd "$root/run"

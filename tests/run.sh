@@ -6,7 +6,7 @@ root="$(cd "$(dirname "$0")/.." && pwd)"
 cd "$root"
 dotnet build -c Release -nologo -v:q tests/NorvaRix.Tests.vbproj
 dotnet build -c Release -nologo -v:q stubs/FBR/FBR.vbproj
-[ -d stubs/SqlServer ] && dotnet build -c Release -nologo -v:q stubs/SqlServer/SqlServer.vbproj
+dotnet build -c Release -nologo -v:q stubs/SqlServer/SqlServer.vbproj
 data="$(mktemp -d)"
 export SQL_PORT=14330
 source stubs/services.sh "$data/sql"
