@@ -4,9 +4,9 @@ Public Class frmBrandItems
 
     Private Sub BrandItemsBindingNavigatorSaveItem_Click(sender As Object, e As EventArgs) Handles BrandItemsBindingNavigatorSaveItem.Click
         Try
-            ' Validate and EndEdit push the value still being typed into the current row, so it
-            ' reaches the table before it is saved.
-            Me.SelectNextControl(Me.ActiveControl, True, True, True, True) ' Mono leaves Validate unimplemented: leaving the box validates it.
+            ' Leaving the focused box (Mono leaves Form.Validate unimplemented) and EndEdit push the
+            ' value still being typed into the current row, so it reaches the table before it is saved.
+            Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
             Me.BrandItemsBindingSource.EndEdit()
             Dim MyTable As New DataTable
             MyTable = BrandItemsBindingSource.DataSource

@@ -2,9 +2,9 @@ Public Class frmItems
 
     Private Sub MFBindingNavigatorSaveItem_Click(sender As System.Object, e As System.EventArgs) Handles MFBindingNavigatorSaveItem.Click
         Try
-            ' Validate pushes the focused box's edit into the row and EndEdit commits it before
-            ' saving.
-            Me.SelectNextControl(Me.ActiveControl, True, True, True, True) ' Mono leaves Validate unimplemented: leaving the box validates it.
+            ' Leaving the focused box (Mono leaves Form.Validate unimplemented) pushes its edit into
+            ' the row and EndEdit commits it before saving.
+            Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
             Me.MFBindingSource.EndEdit()
             Dim dt As New DataTable
             dt = MFBindingSource.DataSource

@@ -2,9 +2,9 @@ Public Class frmVisitors
 
     Private Sub VisitorsBindingNavigatorSaveItem_Click(sender As Object, e As EventArgs) Handles VisitorsBindingNavigatorSaveItem.Click
         Try
-            ' Validate and EndEdit push the cell and row still being edited into the table, so the
-            ' last change is not left out of the save.
-            Me.SelectNextControl(Me.ActiveControl, True, True, True, True) ' Mono leaves Validate unimplemented: leaving the box validates it.
+            ' Leaving the focused box (Mono leaves Form.Validate unimplemented) and EndEdit push the
+            ' cell and row still being edited into the table, so the last change is not left out of the save.
+            Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
             Me.VisitorsBindingSource.EndEdit()
             Dim DT As New DataTable
             ' This is the table assigned in Load.

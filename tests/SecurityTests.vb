@@ -46,9 +46,14 @@ Public Class SecurityTests
     End Sub
 
     <Test>
-    Public Sub LogInAndOutEntriesAreWritten()
+    Public Sub ExitAsksThenWritesTheLogOutEntry()
         TestDb.Open()
-        NorvaRix.mSecurity.AddUserLog("admin", "Log Out")
+        Dim f = NorvaRix.My.Forms.frmMain
+        f.Show()
+        Using boxes As New MsgBoxes(DialogResult.Yes)
+            f.Close()
+            CollectionAssert.AreEqual({"Are you sure to exit application?"}, boxes.Texts)
+        End Using
         Assert.AreEqual(1, NorvaRix.mSession.GetData("select * from SUserLog where Action='Log Out' and UserID='admin'").Rows.Count)
     End Sub
 
