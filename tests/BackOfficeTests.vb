@@ -210,16 +210,19 @@ Public Class BackOfficeTests
         IO.File.Copy("settings.xml", IO.Path.Combine(folder, "settings.xml"))
         Dim server = "127.0.0.1," & TestDb.Port
         ' The program started as a user starts it shows frmSetup (no connections.xml); Save ends it.
+        ' A failing step still ends the program (it would hold the test run's output open).
         Using p = Process.Start(New ProcessStartInfo("mono", """" & GetType(NorvaRix.frmSetup).Assembly.Location & """") With {.WorkingDirectory = folder, .UseShellExecute = False})
-            Xdo("search --sync --name ^Setup$ windowfocus --sync")
-            For Each v In {server, "sa", "sa", pos, Nothing, Nothing, Nothing, server, "bo", "secret", db}
-                If v IsNot Nothing Then Xdo("key ctrl+a type --delay 20 """ & v & """")
-                Xdo("key Tab")
-            Next
-            Xdo("search --name ""^Save && Close$"" mousemove --window %1 5 5 click 1")
-            Dim ended = p.WaitForExit(20000)
-            If Not ended Then p.Kill()
-            Assert.IsTrue(ended, "Save ends the program")
+            Try
+                Xdo("search --sync --name ^Setup$ windowfocus --sync")
+                For Each v In {server, "sa", "sa", pos, Nothing, Nothing, Nothing, server, "bo", "secret", db}
+                    If v IsNot Nothing Then Xdo("key ctrl+a type --delay 20 """ & v & """")
+                    Xdo("key Tab")
+                Next
+                Xdo("search --name ""^Save && Close$"" mousemove --window %1 5 5 click 1")
+                Assert.IsTrue(p.WaitForExit(20000), "Save ends the program")
+            Finally
+                If Not p.HasExited Then p.Kill()
+            End Try
         End Using
         Environment.CurrentDirectory = folder
         Dim frm As New NorvaRix.frmSetup
