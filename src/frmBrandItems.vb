@@ -4,9 +4,9 @@ Public Class frmBrandItems
 
     Private Sub BrandItemsBindingNavigatorSaveItem_Click(sender As Object, e As EventArgs) Handles BrandItemsBindingNavigatorSaveItem.Click
         Try
-            ' Leaving the focused box (Mono leaves Form.Validate unimplemented) and EndEdit push the
-            ' value still being typed into the current row, so it reaches the table before it is saved.
-            Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
+            ' Validate and EndEdit push the value still being typed into the current row, so it
+            ' reaches the table before it is saved.
+            Me.Validate()
             Me.BrandItemsBindingSource.EndEdit()
             Dim MyTable As New DataTable
             MyTable = BrandItemsBindingSource.DataSource
@@ -45,11 +45,12 @@ Public Class frmBrandItems
                 ' "CommissionTextBox" binds to "Commission"; a text box here must follow that
                 ' naming.
                 Dim nm As String = Strings.Left(txt.Name, InStr(txt.Name, "TextBox") - 1)
-                txt.DataBindings.Add(New Binding("Text", Me.BrandItemsBindingSource, nm))
+                ' Written on each change, as in frmItems (Mono).
+                txt.DataBindings.Add(New Binding("Text", Me.BrandItemsBindingSource, nm) With {.FormattingEnabled = True, .DataSourceUpdateMode = DataSourceUpdateMode.OnPropertyChanged})
             End If
         Next
 
-        cboBrandID.DataBindings.Add(New Binding("SelectedValue", Me.BrandItemsBindingSource, "BrandID"))
+        cboBrandID.DataBindings.Add(New Binding("SelectedValue", Me.BrandItemsBindingSource, "BrandID") With {.DataSourceUpdateMode = DataSourceUpdateMode.OnPropertyChanged})
         Common.GridColWidthsGet(grdBItems)
 
     End Sub

@@ -170,6 +170,7 @@ Partial Class frmData
         Me.txtFind.Font = New System.Drawing.Font("Segoe UI", 9.0!)
         Me.txtFind.Name = "txtFind"
         Me.txtFind.Size = New System.Drawing.Size(100, 25)
+        Me.txtFind.TextBox.MinimumSize = Me.txtFind.Size ' Mono sizes a tool strip text box to its text
         '
         'btnFind
         '

@@ -319,6 +319,7 @@ Partial Class frmItems
         Me.txtFind.Font = New System.Drawing.Font("Segoe UI", 9.0!)
         Me.txtFind.Name = "txtFind"
         Me.txtFind.Size = New System.Drawing.Size(100, 25)
+        Me.txtFind.TextBox.MinimumSize = Me.txtFind.Size ' Mono sizes a tool strip text box to its text
         Me.txtFind.ToolTipText = "For finding text. Use % sign for wildcard sarch."
         '
         'btnFind

@@ -2,9 +2,9 @@ Public Class frmItems
 
     Private Sub MFBindingNavigatorSaveItem_Click(sender As System.Object, e As System.EventArgs) Handles MFBindingNavigatorSaveItem.Click
         Try
-            ' Leaving the focused box (Mono leaves Form.Validate unimplemented) pushes its edit into
-            ' the row and EndEdit commits it before saving.
-            Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
+            ' Validate pushes the focused box's edit into the row and EndEdit commits it before
+            ' saving.
+            Me.Validate()
             Me.MFBindingSource.EndEdit()
             Dim dt As New DataTable
             dt = MFBindingSource.DataSource
@@ -27,6 +27,7 @@ Public Class frmItems
     End Sub
 
     Private Sub BindMyDt(dt As DataTable)
+        MFBindingSource.MoveFirst() ' Mono keeps the old position over the new table (its grid then fails)
         MFBindingSource.DataSource = dt
         MFDataGridView.DataSource = MFBindingSource
         MFBindingNavigator.BindingSource = MFBindingSource
@@ -40,7 +41,9 @@ Public Class frmItems
                 ' This runs on every load or search, and a second Text binding on one control
                 ' throws, so old bindings go first.
                 tb.DataBindings.Clear()
-                tb.DataBindings.Add(New Binding("Text", MFBindingSource, cn))
+                ' Mono writes a box's text into the row only when the box is left, and its Binding
+                ' constructor drops formattingEnabled (without it a new row's empty number throws).
+                tb.DataBindings.Add(New Binding("Text", MFBindingSource, cn) With {.FormattingEnabled = True, .DataSourceUpdateMode = DataSourceUpdateMode.OnPropertyChanged})
             End If
         Next
         MFDataGridView.AutoResizeColumns()

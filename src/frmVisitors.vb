@@ -2,9 +2,10 @@ Public Class frmVisitors
 
     Private Sub VisitorsBindingNavigatorSaveItem_Click(sender As Object, e As EventArgs) Handles VisitorsBindingNavigatorSaveItem.Click
         Try
-            ' Leaving the focused box (Mono leaves Form.Validate unimplemented) and EndEdit push the
-            ' cell and row still being edited into the table, so the last change is not left out of the save.
-            Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
+            ' Validate and EndEdit push the cell and row still being edited into the table, so the
+            ' last change is not left out of the save.
+            Me.Validate()
+            Me.VisitorsDataGridView.EndEdit() ' Mono's Validate leaves the cell's edit in the grid
             Me.VisitorsBindingSource.EndEdit()
             Dim DT As New DataTable
             ' This is the table assigned in Load.

@@ -52,6 +52,13 @@ Public Class ucTable
                 Exit Sub
             End If
 
+            ' The edit in hand goes into the table; Mono's grid adds blank rows on Enter, left out here.
+            grdTable.EndEdit()
+            dataSource.EndEdit()
+            For Each r As DataRow In CType(dataSource.DataSource, DataTable).Select("", "", DataViewRowState.Added)
+                If r.ItemArray.All(Function(v) IsDBNull(v)) Then r.Delete()
+            Next
+
             Dim md As New MasterData(mSession, lstTable.SelectedValue)
             md.Save(dataSource.DataSource)
             If md.GetLastError <> "" Then

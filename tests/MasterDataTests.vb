@@ -42,11 +42,6 @@ Public Class MasterDataTests
         Return Application.OpenForms.OfType(Of T).Last()
     End Function
 
-    ' A user types into a bound box and leaves it: the value goes into the row.
-    Private Sub Type(tb As TextBox, text As String)
-        tb.Text = text
-        tb.DataBindings(0).WriteValue()
-    End Sub
 
     Private Sub Items()
         Exec("insert into mf (ItemID, Descp, SRate) values ('T1', 'Green tea', 50)")
@@ -60,21 +55,27 @@ Public Class MasterDataTests
 
     <Test>
     Public Sub J32_ItemAddedFoundEditedAndAudited()
+        Items()
         Dim f = Opened(Of frmItems)("M02")
         f.BindingNavigatorAddNewItem.PerformClick()
-        Type(f.ItemIDTextBox, "IT1")
-        Type(f.DescpTextBox, "Green tea")
-        Type(f.SRateTextBox, "118")
-        Type(f.FixedTaxTextBox, "18")
+        ' Boxes are typed into (none of them left) or, for the tax rate, filled by Calc Tax Per.
+        f.ItemIDTextBox.Text = "IT1"
+        f.DescpTextBox.Text = "Green leaf"
+        f.SRateTextBox.Text = "118"
+        f.FixedTaxTextBox.Text = "18"
         f.ButtonCalcPer.PerformClick()
         Assert.AreEqual("18", f.TaxPerTextBox.Text)
-        f.TaxPerTextBox.DataBindings(0).WriteValue()
+        f.DepttTextBox.Text = "Tea"
         f.MFBindingNavigatorSaveItem.PerformClick()
-        Assert.AreEqual(18.0, Scalar("select TaxPer from mf where ItemID = 'IT1'"))
+        Assert.AreEqual("18|Tea", String.Join("|", Scalar("select TaxPer from mf where ItemID = 'IT1'"), Scalar("select Deptt from mf where ItemID = 'IT1'")))
+        f.BindingNavigatorAddNewItem.PerformClick()
+        Assert.AreEqual("", f.ItemIDTextBox.Text & f.FixedTaxTextBox.Text, "a new row's boxes")
 
-        f.txtFind.Text = "green"
+        f.txtFind.Text = "leaf"
         f.btnFind.PerformClick()
         Assert.AreEqual(1, f.MFBindingSource.Count)
+        f.TabControl1.SelectedIndex = 1
+        Assert.AreEqual("IT1", Rows(f.MFDataGridView, "ItemID"))
         ' The edit is still in the focused box when Save is pressed.
         f.Activate()
         f.DescpTextBox.Focus()
@@ -84,22 +85,21 @@ Public Class MasterDataTests
         f.DescpTextBox.Text = "Black tea"
         f.MFBindingNavigatorSaveItem.PerformClick()
         Assert.AreEqual("Black tea", Scalar("select Descp from mf where ItemID = 'IT1'"))
-        Assert.AreEqual(1, Scalar("select count(*) from AuditLog where PK = 'ItemID=IT1' and LogType = 'U' and ColumnName = 'Descp' and OldValue = 'Green tea' and NewValue = 'Black tea'"))
+        Assert.AreEqual(1, Scalar("select count(*) from AuditLog where PK = 'ItemID=IT1' and LogType = 'U' and ColumnName = 'Descp' and OldValue = 'Green leaf' and NewValue = 'Black tea'"))
         Assert.AreEqual(1, Scalar("select count(*) from AuditLog where PK = 'ItemID=IT1' and LogType = 'I' and ColumnName = 'TaxPer'"))
     End Sub
 
     <Test>
-    Public Sub J33_BrandItemSaved()
+    Public Sub J33_BrandItemPickedWithFinderSaved()
+        Items()
         Exec("insert into Brands (BrandID, BrandName) values (7, 'Acme')")
         Dim f = Opened(Of frmBrandItems)("M11")
         f.BindingNavigatorAddNewItem.PerformClick()
-        Type(f.ItemIDTextBox, "B1")
-        Type(f.DescpTextBox, "Acme soap")
-        Type(f.CommissionTextBox, "2.5")
+        Pick(f, "Coff")
+        f.CommissionTextBox.Text = "2.5"
         f.cboBrandID.SelectedValue = 7
-        f.cboBrandID.DataBindings(0).WriteValue()
         f.BrandItemsBindingNavigatorSaveItem.PerformClick()
-        Assert.AreEqual(7, Scalar("select BrandID from BrandItems where ItemID = 'B1' and Commission = 2.5"))
+        Assert.AreEqual(1, Scalar("select count(*) from BrandItems where ItemID = 'C1' and Descp = 'Coffee' and BrandID = 7 and Commission = 2.5"))
     End Sub
 
     ' A row is added with the navigator, typed into the grid, and left for another row.
@@ -209,24 +209,32 @@ Public Class MasterDataTests
         Assert.AreEqual("210", Rows(f.lstFinder, "NewValue"))
     End Sub
 
-    <Test>
-    Public Sub J53_FinderReturnsValuesAndCopies()
-        Items()
-        Dim b = Opened(Of frmBrandItems)("M11")
-        Dim copied As String = Nothing
+    ' Picks the item whose Descp starts with the text in the finder that frmBrandItems' button
+    ' opens; inFinder runs there first.
+    Private Sub Pick(b As frmBrandItems, descp As String, Optional inFinder As Action(Of frmFinder) = Nothing)
         Dim t As New Timer With {.Interval = 200}
         AddHandler t.Tick, Sub()
                                Dim f = Application.OpenForms.OfType(Of frmFinder).FirstOrDefault()
                                If f Is Nothing OrElse Not f.Visible Then Exit Sub
                                t.Stop()
                                f.chkAutoRefresh.Checked = False
-                               Filter(f, "Descp", "Starts With", "Coff")
-                               f.CopyToolStripMenuItem.PerformClick()
-                               copied = Clipboard.GetText()
+                               Filter(f, "Descp", "Starts With", descp)
+                               If inFinder IsNot Nothing Then inFinder(f)
                                f.btnSelect.PerformClick()
                            End Sub
         t.Start()
         b.btnFind.PerformClick()
+    End Sub
+
+    <Test>
+    Public Sub J53_FinderReturnsValuesAndCopies()
+        Items()
+        Dim b = Opened(Of frmBrandItems)("M11")
+        Dim copied As String = Nothing
+        Pick(b, "Coff", Sub(f)
+                            f.CopyToolStripMenuItem.PerformClick()
+                            copied = Clipboard.GetText()
+                        End Sub)
         Assert.AreEqual("C1", b.ItemIDTextBox.Text)
         Assert.AreEqual("Coffee", b.DescpTextBox.Text)
         StringAssert.StartsWith("ItemID" & vbTab & "Descp" & vbTab & "SRate", copied)
@@ -286,9 +294,13 @@ Public Class MasterDataTests
         u.btnRef.PerformClick()
         Assert.AreEqual("Before", u.grdTable("BrandName", 0).Value)
         u.chkAllowSave.Checked = True
-        CType(u.dataSource.Current, DataRowView)("BrandName") = "After"
-        u.dataSource.EndEdit()
+        ' Enter on the last row (Mono's grid adds blank rows), then the name typed over and left in hand.
+        u.grdTable.CurrentCell = u.grdTable("BrandName", 0)
+        GetType(DataGridView).GetMethod("ProcessDialogKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(u.grdTable, New Object() {Keys.Enter})
+        u.grdTable.CurrentCell = u.grdTable("BrandName", 0)
+        u.grdTable.BeginEdit(True)
+        u.grdTable.EditingControl.Text = "After"
         u.btnSave.PerformClick()
-        Assert.AreEqual("After", Scalar("select BrandName from Brands where BrandID = 30"))
+        Assert.AreEqual("1 After", Scalar("select cast(count(*) as varchar) + ' ' + max(BrandName) from Brands"))
     End Sub
 End Class

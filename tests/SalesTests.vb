@@ -227,7 +227,10 @@ Public Class SalesTests
         Dim f = Opened(Of frmVisitors)("V01")
         f.BindingNavigatorAddNewItem.PerformClick()
         Type(f.VisitorsDataGridView, 0, "VisitorName", "Ann")
-        Type(f.VisitorsDataGridView, 0, "Contact", "0300")
+        ' The contact is still being typed when Save is pressed.
+        f.VisitorsDataGridView.CurrentCell = f.VisitorsDataGridView("Contact", 0)
+        f.VisitorsDataGridView.BeginEdit(True)
+        f.VisitorsDataGridView.EditingControl.Text = "0300"
         f.VisitorsBindingNavigatorSaveItem.PerformClick()
         Assert.AreEqual("Ann|0300", Rows("select VisitorName, Contact from visitors"))
     End Sub
