@@ -383,13 +383,13 @@ Public Class DLPOS
             Dim sql As String =
                 "select a.DocId, a.DocDate, a.Stax, a.FBR_InvoiceNo,
 		            sum(NetAmount) totalAmt,
-                    sum(c.taxamt) NAmt, sum(a.disc) disc, 
-					sum(a.disc-round(a.disc/(100+a.Stax)*100,0)) disctax
+                    sum(c.taxamt) NAmt, a.disc, 
+					a.disc-round(a.disc/(100+a.Stax)*100,0) disctax
               from msale a inner join dsale c
 	                    on a.DocId=c.DocId and a.BranchId=c.BranchId
               where docdate between @fromdate and @todate
               and isnull(FBR_InvoiceNo,'')<>''
-              group by a.DocId, a.DocDate, a.Stax, a.FBR_InvoiceNo"
+              group by a.DocId, a.DocDate, a.Stax, a.FBR_InvoiceNo, a.Disc"
             Dim dt As New DataTable
             Try
                 Using cn As New SqlClient.SqlConnection(mSession.ConnectionString)

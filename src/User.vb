@@ -164,6 +164,7 @@ Public NotInheritable Class User
                         mNewDocID = Common.GetSetupNewDocID()
                         Login = True
                     Else
+                        AddInvalidLogins(pUserID)
                         MsgBox("Invalid password entered.", MsgBoxStyle.Critical, "Login")
                         Return False
                     End If

@@ -236,6 +236,15 @@ Public Class SalesTests
     End Sub
 
     <Test>
+    Public Sub J42_TaxReportTakesTheBillDiscountOnce()
+        Exec("insert into msale (DocId, BranchId, DocDate, Disc, Stax, FBR_InvoiceNo) values (5, 1, '" & Format(Today, "yyyy-MM-dd") & "', 10, 17, 'INV5')")
+        Exec("insert into dsale (DocId, BranchId, ItemId, Qty, Rate, Amount, NetAmount, TaxAmt) values (5, 1, 'A1', 1, 1170, 1170, 1170, 170), (5, 1, 'C1', 1, 1000, 1000, 1000, 0)")
+        Opened(Of frmTaxRpt)("R07").btnPreview.PerformClick()
+        Dim dt As DataTable = Application.OpenForms.OfType(Of frmReport).Last().rptViewer.LocalReport.DataSources(0).Value
+        Assert.AreEqual("5|17|INV5|2170|170|10|1", String.Join("|", dt.Rows.Cast(Of DataRow).Single().ItemArray.Where(Function(v) Not TypeOf v Is Date)))
+    End Sub
+
+    <Test>
     Public Sub PercentDiscountIsTakenAfterSlipsAndFixedDiscounts()
         Dim f = Opened(Of frmSales)("S01")
         Scan(f, "C1")

@@ -22,6 +22,31 @@ Public Class SecurityTests
     End Sub
 
     <Test>
+    Public Sub WrongPasswordsPastTheLockoutThresholdLockTheUser()
+        TestDb.Open()
+        NorvaRix.mSecurity.AddUser("clerk", "Clerk", "pw")
+        Dim options As New NorvaRix.frmPswdOptions
+        options.Show()
+        options.txtLock.Text = "2"
+        Using boxes As New MsgBoxes(DialogResult.OK)
+            options.btnSave.PerformClick()
+            options.Close()
+            For Each pw In {"x", "x", "pw", "x", "x", "x", "pw"}
+                Dim login As New NorvaRix.frmLogin
+                login.Show()
+                login.UsernameTextBox.Text = "clerk"
+                login.PasswordTextBox.Text = pw
+                login.OK.PerformClick()
+                login.Close()
+            Next
+            NorvaRix.My.Forms.frmMain.Hide()
+            ' The good login between resets the count: only the third wrong one after it locks.
+            Dim invalid = "Invalid password entered."
+            CollectionAssert.AreEqual({invalid, invalid, invalid, invalid, invalid, "User has been locked out."}, boxes.Texts)
+        End Using
+    End Sub
+
+    <Test>
     Public Sub PolicyRefusesShortPasswordThenChangeIsStored()
         TestDb.Open()
         Dim options As New NorvaRix.frmPswdOptions
