@@ -7,7 +7,7 @@ cd "$root"
 dotnet build -c Release -nologo -v:q src/NorvaRix.vbproj
 dotnet build -c Release -nologo -v:q stubs/FBR/FBR.vbproj
 dotnet build -c Release -nologo -v:q stubs/SqlServer/SqlServer.vbproj
-export PATH="$root/stubs/Calculator:$PATH"
+export PATH="$root/stubs/Calculator:$root/stubs/Explorer:$PATH"
 source stubs/services.sh "$root/run/data"
 cd "$root/run"
 exec mono "$root/src/bin/Release/NorvaRix.exe"

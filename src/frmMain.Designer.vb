@@ -417,6 +417,7 @@ Partial Class frmMain
                     Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.tvMain.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.tvMain.HideSelection = False
         Me.tvMain.Font = New System.Drawing.Font("Calibri", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tvMain.ImageIndex = 0
         Me.tvMain.ImageList = Me.imgList

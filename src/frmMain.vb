@@ -207,7 +207,26 @@ Public Class frmMain
     End Sub
 
     Private Sub btnFindNext_Click(sender As Object, e As EventArgs) Handles btnFindNext.Click
+        ' Matching as in SearchTCode, in the tree's order: the next match after the selected node,
+        ' or the first one when none follows it or nothing is selected.
+        Dim allNodes As New List(Of TreeNode)
+        For Each oNode As TreeNode In tvMain.Nodes
+            ListTCodes(oNode, allNodes)
+        Next
+        Dim isMatch = Function(t As TreeNode) t.Name.ToLower.Contains(txtTCode.Text.ToLower) Or t.Text.ToLower.Contains(txtTCode.Text.ToLower)
+        Dim nextNode As TreeNode = allNodes.Skip(allNodes.IndexOf(tvMain.SelectedNode) + 1).FirstOrDefault(isMatch)
+        If nextNode Is Nothing Then nextNode = allNodes.FirstOrDefault(isMatch)
+        If nextNode IsNot Nothing Then
+            tvMain.SelectedNode = nextNode
+            nextNode.EnsureVisible()
+        End If
+    End Sub
 
+    Private Sub ListTCodes(ByVal parentNode As TreeNode, ByVal allNodes As List(Of TreeNode))
+        For Each t As TreeNode In parentNode.Nodes
+            allNodes.Add(t)
+            ListTCodes(t, allNodes)
+        Next
     End Sub
 
 
@@ -274,6 +293,6 @@ Public Class frmMain
     End Sub
 
     Private Sub OpenInstallationFolderToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles OpenInstallationFolderToolStripMenuItem.Click
-        Process.Start(Application.StartupPath)
+        Process.Start("explorer", """" & Application.StartupPath & """")
     End Sub
 End Class

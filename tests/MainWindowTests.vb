@@ -70,6 +70,21 @@ Public Class MainWindowTests
     End Sub
 
     <Test>
+    Public Sub FindNextVisitsEveryMatchInTreeOrderThenStartsAgain()
+        Dim f = NorvaRix.My.Forms.frmMain
+        f.Show()
+        f.txtTCode.Text = "stock"
+        f.btnFind.PerformClick()
+        Dim visited As New List(Of String) From {f.tvMain.SelectedNode.Name}
+        For i = 1 To 3
+            f.btnFindNext.PerformClick()
+            visited.Add(f.tvMain.SelectedNode.Name)
+        Next
+        f.Hide()
+        Assert.AreEqual({"R03", "R04", "S03", "R03"}, visited.ToArray())
+    End Sub
+
+    <Test>
     Public Sub NumberColumnAcceptsOnlyAllowedCharacters()
         Dim c As New NorvaRix.xGridNumCol
         Dim kept = Function() New String("0123456789.-/a ,".Where(Function(ch) c.IsAllowed(ch)).ToArray)

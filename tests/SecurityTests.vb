@@ -31,6 +31,7 @@ Public Class SecurityTests
         Using boxes As New MsgBoxes(DialogResult.OK)
             options.btnSave.PerformClick()
             options.Close()
+            Dim remembered = GetSetting("ARIAPP", "Login", "User", "admin") ' the good login stores "clerk" there
             For Each pw In {"x", "x", "pw", "x", "x", "x", "pw"}
                 Dim login As New NorvaRix.frmLogin
                 login.Show()
@@ -40,6 +41,7 @@ Public Class SecurityTests
                 login.Close()
             Next
             NorvaRix.My.Forms.frmMain.Hide()
+            SaveSetting("ARIAPP", "Login", "User", remembered)
             ' The good login between resets the count: only the third wrong one after it locks.
             Dim invalid = "Invalid password entered."
             CollectionAssert.AreEqual({invalid, invalid, invalid, invalid, invalid, "User has been locked out."}, boxes.Texts)
