@@ -42,7 +42,6 @@ Public Class MasterDataTests
         Return Application.OpenForms.OfType(Of T).Last()
     End Function
 
-
     Private Sub Items()
         Exec("insert into mf (ItemID, Descp, SRate) values ('T1', 'Green tea', 50)")
         Exec("insert into mf (ItemID, Descp, SRate) values ('T2', 'Tea bags', 150)")
