@@ -1,7 +1,7 @@
 Imports System.Data.SqlClient
 ''' <summary>
 ''' Writes one AuditLog row per changed column of a DataTable, over a single connection opened when
-''' the object is created.
+''' the object is created and closed by Commit or Rollback.
 ''' </summary>
 Public Class AuditLog
     Dim ds As New DataSet
@@ -36,11 +36,13 @@ Public Class AuditLog
     Public Sub Commit()
         On Error Resume Next
         tran.Commit()
+        cn.Close()
     End Sub
 
     Public Sub Rollback()
         On Error Resume Next
         tran.Rollback()
+        cn.Close()
     End Sub
 
     Public Sub Save(ByVal TableName As String, ByVal dt As DataTable)
@@ -61,12 +63,12 @@ Public Class AuditLog
                 If .Rows(x).RowState = DataRowState.Added Or .Rows(x).RowState = DataRowState.Modified Or .Rows(x).RowState = DataRowState.Deleted Then
                     For Each dr As DataRow In dtT.Rows
                         If .Rows(x).RowState = DataRowState.Added Then
-                            pk &= IIf(pk = "", "", pk & ",") & dr.Item("column_name") & "=" & .Rows(x).Item(dr.Item("column_name")).ToString
+                            pk &= IIf(pk = "", "", ",") & dr.Item("column_name") & "=" & .Rows(x).Item(dr.Item("column_name")).ToString
                         Else
                             ' Deleted rows have no Current version, so the key is read from
                             ' Original. Modified rows are also keyed by their value before the
                             ' edit. A single key ID of 5 gives "ID=5".
-                            pk &= IIf(pk = "", "", pk & ",") & dr.Item("column_name") & "=" & .Rows(x).Item(dr.Item("column_name"), DataRowVersion.Original).ToString
+                            pk &= IIf(pk = "", "", ",") & dr.Item("column_name") & "=" & .Rows(x).Item(dr.Item("column_name"), DataRowVersion.Original).ToString
                         End If
                     Next
                 End If

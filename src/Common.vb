@@ -180,7 +180,7 @@ Public Class Common
             oSheet.Range("A1").Select()
             ' The copy includes a leading column of row-header cells when the grid shows row
             ' headers; deleting column A drops it so the data starts in column A.
-            oXL.Selection.EntireColumn.Delete()
+            If grd.RowHeadersVisible Then oXL.Selection.EntireColumn.Delete()
             oSheet.cells.select
             oXL.selection.WrapText = False
 
@@ -332,7 +332,7 @@ Public Class Common
         dt = mSession.GetData("select * from appsetup")
         If dt.Rows.Count > 0 Then
             With dt.Rows(0)
-                If .Item("companylog").ToString <> "" Then
+                If .Item("companylogo").ToString <> "" Then
                     img = BytesToImage(.Item("companylogo"), retWidth, retHeight)
                 End If
             End With
@@ -824,6 +824,7 @@ Public Class Common
             cmd.ExecuteNonQuery()
             cmd.Dispose()
         Next Sql
+        strConnection.Close()
     End Sub
     Private Shared Sub ExecuteScript(ByVal dbScript As String)
         On Error Resume Next
@@ -838,6 +839,7 @@ Public Class Common
             cmd.ExecuteNonQuery()
             cmd.Dispose()
         Next Sql
+        strConnection.Close()
     End Sub
     Public Shared Function GetDecimals() As Integer
         GetDecimals = 0

@@ -424,8 +424,7 @@ Public Class DLPOS
             Return mSession.GetData("select * from DiscountUsers")
         End Function
         ''' <summary>
-        ''' This is the only write in this class that shows its error to the user. The other writes
-        ''' drop exceptions silently.
+        ''' Like the other discount writes, this shows its error to the user.
         ''' </summary>
         Public Shared Sub Insert(DiscountID As Integer, UserID As String)
             Dim sql As String =
@@ -464,7 +463,7 @@ Public Class DLPOS
                 da.Dispose()
                 cn.Dispose()
             Catch ex As Exception
-
+                MsgBox(ex.Message)
             End Try
         End Sub
     End Class
@@ -495,7 +494,7 @@ Public Class DLPOS
                 da.Dispose()
                 cn.Dispose()
             Catch ex As Exception
-
+                MsgBox(ex.Message)
             End Try
         End Sub
         ''' <summary>
@@ -515,7 +514,7 @@ Public Class DLPOS
                 da.Dispose()
                 cn.Dispose()
             Catch ex As Exception
-
+                MsgBox(ex.Message)
             End Try
         End Sub
     End Class

@@ -73,6 +73,7 @@ Public Class DirectPrint
         ' blank.
         ev.Graphics.FillRectangle(Brushes.White, adjustedRect)
         ev.Graphics.DrawImage(pageImage, adjustedRect)
+        pageImage.Dispose()
         m_currentPageIndex += 1
         ' Requests another page until every rendered stream has been drawn once.
         ev.HasMorePages = (m_currentPageIndex < m_streams.Count)
@@ -341,10 +342,11 @@ Public Class DirectPrint
             Printer.Print("Disc. / Slips Adjusted:;" & dDiscAmt, sWidth, StrForm)
         End If
 
-        ' Net = totalAmt - adjAmt - Disc, plus 1 whenever the computed sales tax is non-zero. For
-        ' example, 1000 - 50 - 20 = 930, which becomes 931 with tax.
+        ' Net = totalAmt - adjAmt - Disc, plus the 1 of the POS Service Fee line printed above when
+        ' the bill carries an FBR invoice number. For example, 1000 - 50 - 20 = 930, which
+        ' becomes 931 with the fee.
         Dim netAmt As Single = (drMain("totalAmt") - drMain("adjAmt")) - drMain("Disc")
-        If dSalesTaxAmt <> 0 Then netAmt += 1 'account for POS Service charges
+        If fiscalize_ref.Trim() <> "" Then netAmt += 1 'account for POS Service charges
 
         ' Change goes negative when CashRcvd is below netAmt. For example, 1000 received against
         ' 931 gives 69.

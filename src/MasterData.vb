@@ -31,6 +31,7 @@ Public Class MasterData
     End Function
     Public Function Save(dt As DataTable) As Integer
         Dim retval As Integer = 0
+        trans = Nothing
         Try
             cn = New SqlConnection(mUser.ConnectionString)
             cn.Open()

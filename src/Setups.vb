@@ -86,6 +86,8 @@ Public Class PasswordSettings
         ' Update relies on.
         Dim CMB As New SqlClient.SqlCommandBuilder(adp)
         adp.Fill(ds, _table)
+        ' Update opens the connection again when it needs it.
+        cn.Close()
         If ds.Tables(_table).Rows.Count > 0 Then
             With ds.Tables(_table).Rows(0)
                 _MinLength = .Item("minlength")

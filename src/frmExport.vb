@@ -160,7 +160,7 @@ Public Class frmExport
 	Private Sub btnExpFiles_Click(sender As Object, e As EventArgs) Handles btnExpFiles.Click
 		With SaveFileDialog1
 			.Filter = "XML Files|*.xml"
-			.ShowDialog()
+			If .ShowDialog() <> DialogResult.OK Then Exit Sub
 			If .FileName = "" Then Exit Sub
 		End With
 
@@ -274,7 +274,7 @@ Public Class frmExport
 					cmd.CommandType = CommandType.Text
 					cmd.CommandText = sql
 					cmd.CommandTimeout = 30
-					cmd.Parameters.Add(New SqlParameter("@date", dtpDate.Value.Date))
+					cmd.Parameters.Add(New SqlParameter("@date", CDate(stDate).Date))
 					cmd.Parameters.Add(New SqlParameter("@branchid", locID))
 					cmd.Transaction = sqltran
 					cmd.ExecuteNonQuery()
@@ -332,8 +332,8 @@ Public Class frmExport
 			Using cmd = New SqlCommand("sp_Update_POS_Sales", sqlcn)
 				cmd.CommandType = CommandType.StoredProcedure
 				cmd.CommandTimeout = 30
-				cmd.Parameters.Add(New SqlParameter("@date", dtpDate.Value.Date))
-				cmd.Parameters.Add(New SqlParameter("@locid", BranchID))
+				cmd.Parameters.Add(New SqlParameter("@date", CDate(stDate).Date))
+				cmd.Parameters.Add(New SqlParameter("@locid", locID))
 				cmd.Transaction = sqltran
 				cmd.ExecuteNonQuery()
 				cmd.Dispose()

@@ -234,17 +234,17 @@ Public Class frmFinder
         'filter1
         If cboFilterBy1.Enabled And txtFilter1.Text <> "" Then
             If cboFilterBy1.SelectedIndex = 0 Then
-                d &= " and " & GetKeyWordsFindSQL(cboFilterType1.Text, txtFilter1.Text)
+                d &= IIf(d = "", "", " and ") & GetKeyWordsFindSQL(cboFilterType1.Text, txtFilter1.Text)
             Else
-                d &= " and " & GetFindSql(cboFilterBy1.Text, cboFilterBy1.SelectedIndex, cboFilterType1.Text, txtFilter1.Text)
+                d &= IIf(d = "", "", " and ") & GetFindSql(cboFilterBy1.Text, cboFilterBy1.SelectedIndex, cboFilterType1.Text, txtFilter1.Text)
             End If
         End If
         'filter2
         If cboFilterBy2.Enabled And txtFilter2.Text <> "" Then
             If cboFilterBy2.SelectedIndex = 0 Then
-                d &= " and " & GetKeyWordsFindSQL(cboFilterType2.Text, txtFilter2.Text)
+                d &= IIf(d = "", "", " and ") & GetKeyWordsFindSQL(cboFilterType2.Text, txtFilter2.Text)
             Else
-                d &= " and " & GetFindSql(cboFilterBy2.Text, cboFilterBy2.SelectedIndex, cboFilterType2.Text, txtFilter2.Text)
+                d &= IIf(d = "", "", " and ") & GetFindSql(cboFilterBy2.Text, cboFilterBy2.SelectedIndex, cboFilterType2.Text, txtFilter2.Text)
             End If
         End If
 

@@ -65,8 +65,6 @@ Public Class frmImport
             ' otherwise start a second import.
             btnImport.Enabled = False
             lblStatus.Text = "Loading data (1 of 3) ..."
-            ' The truncate runs before the back-office read, so a later failure leaves MF empty.
-            If chkDeleteItems.Checked Then mSession.ExecuteNonQuery("truncate table MF")
             Dim sSql As String = ""
             Dim dt As New DataTable
             If bo = "DorroLor" Then
@@ -101,6 +99,8 @@ Public Class frmImport
 
             ' For any other back office sSql is still empty here.
             dt = ERP.GetData(sSql)
+            ' MF is emptied only once the back office has returned items, so a failed read keeps it.
+            If chkDeleteItems.Checked And dt.Rows.Count > 0 Then mSession.ExecuteNonQuery("truncate table MF")
             pBar.Value = 0
             pBar.Maximum = dt.Rows.Count
             lblStatus.Text = "Importing data (2 of 3) ..."

@@ -24,6 +24,7 @@ Public Class frmLogin
                         .txtUser.Text = UsernameTextBox.Text
                         .txtPswd.Text = PasswordTextBox.Text
                         .ShowDialog()
+                        .Dispose()
                         lblStatus.Text = "Validating password change ..."
                         If PasswordMustChanged Then End
                     End With
@@ -33,7 +34,8 @@ Public Class frmLogin
                 mSession.UpdateLastLogon(UsernameTextBox.Text)
                 SaveSetting("ARIAPP", "Login", "User", UsernameTextBox.Text)
                 If chkRem.Checked Then
-                    SaveSetting("ARIAPP", "Login", "Pswd", PasswordTextBox.Text)
+                    ' Kept protected for this Windows user only (DPAPI).
+                    SaveSetting("ARIAPP", "Login", "Pswd", Convert.ToBase64String(System.Security.Cryptography.ProtectedData.Protect(System.Text.Encoding.Unicode.GetBytes(PasswordTextBox.Text), Nothing, System.Security.Cryptography.DataProtectionScope.CurrentUser)))
                 Else
                     SaveSetting("ARIAPP", "Login", "Pswd", String.Empty)
                 End If
@@ -60,7 +62,7 @@ Public Class frmLogin
         UsernameTextBox.Text = GetSetting("ARIAPP", "Login", "User", "admin")
         chkRem.Checked = CBool(GetSetting("ARIAPP", "Login", "Rem", CStr(0)))
         If chkRem.Checked Then
-            PasswordTextBox.Text = GetSetting("ARIAPP", "Login", "Pswd", "admin")
+            PasswordTextBox.Text = System.Text.Encoding.Unicode.GetString(System.Security.Cryptography.ProtectedData.Unprotect(Convert.FromBase64String(GetSetting("ARIAPP", "Login", "Pswd", "admin")), Nothing, System.Security.Cryptography.DataProtectionScope.CurrentUser))
         End If
     End Sub
 

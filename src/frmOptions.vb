@@ -50,6 +50,7 @@ Public Class frmOptions
         Me.chkFBR0.Checked = si.FBR_ZeroTax
         Me.txtPCT.Text = si.FBR_PCTCode
         Me.chkEnableRate.Checked = si.EnableRateEditing
+        Me.txtRestUrl.Text = si.FBR_REST_Uri
 
         Dim dt As DataTable = New DataTable
         ' Only the first row of setup is read, and Save writes back to that same row.
@@ -103,8 +104,7 @@ Public Class frmOptions
 
     ''' <summary>
     ''' The order of work is the setup table, then the XML settings file, then company data, then
-    ''' closing. Under Resume Next, a failed table save still writes the XML file and closes the
-    ''' form.
+    ''' closing. A failed table save shows its error and the form stays open.
     ''' </summary>
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         On Error Resume Next
@@ -143,7 +143,7 @@ Public Class frmOptions
             .Item("TSCPrinter") = Me.cboTSC.Text
         End With
 
-        setup.Save(dt)
+        If setup.Save(dt) <> 0 Then MsgBox(setup.GetLastError, MsgBoxStyle.Critical, "Save Error") : Exit Sub
         SaveSettings()
         SaveCompanySetup()
         Me.Close()
@@ -169,7 +169,7 @@ Public Class frmOptions
             If fileLogo <> "" Then DRow("companylogo") = ImageToBytes(fileLogo)
             If fileBG <> "" Then DRow("bgimage") = ImageToBytes(fileBG)
 
-            app.Save(dt)
+            If app.Save(dt) <> 0 Then Throw New Exception(app.GetLastError)
             ' This runs after the save so that the rest of the session picks up the new decimal
             ' count.
             mSession.RefreshDecimals()
@@ -271,8 +271,6 @@ Public Class frmOptions
             Me.cboBackOffice.Text = .BackOffice
             Me.txtPCT.Text = .FBR_PCTCode
             Me.chkEnableRate.Checked = .EnableRateEditing
-            ' This is the only place txtRestUrl is filled from the settings file. On form load it
-            ' keeps its designer text.
             Me.txtRestUrl.Text = .FBR_REST_Uri
 
         End With
@@ -313,12 +311,14 @@ Public Class frmOptions
     End Sub
 
     ''' <summary>
-    ''' This clears both images in the database at once, without waiting for Save. The fileLogo and
-    ''' fileBG paths stay set, so a later Save writes those files again.
+    ''' This clears both images in the database at once, without waiting for Save, and forgets the
+    ''' picked files so a later Save keeps them cleared.
     ''' </summary>
     Private Sub btnResetLogo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnResetLogo.Click
         On Error Resume Next
         mSession.ExecuteNonQuery("update appsetup set companylogo=null, bgimage=null")
+        fileLogo = ""
+        fileBG = ""
         Me.picLogo.Image = Nothing
         Me.picBG.Image = Nothing
     End Sub

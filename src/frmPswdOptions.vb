@@ -17,17 +17,19 @@ Public Class frmPswdOptions
     End Sub
 
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
-        On Error Resume Next
-
-        Dim cSettings As New PasswordSettings(mSession)
-        ' Update returns 0 on success; any other value keeps the dialog open and shows the
-        ' settings' last error.
-        If cSettings.Update(txtLength.Value, txtUpper.Value, txtLower.Value, txtNumbers.Value, txtSpecial.Value, txtExpiry.Value, txtLock.Value) = 0 Then
-            Me.Close()
-        Else
-            MsgBox(cSettings.GetLastError(), vbCritical, "Error Save")
-            Exit Sub
-        End If
+        Try
+            Dim cSettings As New PasswordSettings(mSession)
+            ' Update returns 0 on success; any other value keeps the dialog open and shows the
+            ' settings' last error.
+            If cSettings.Update(txtLength.Value, txtUpper.Value, txtLower.Value, txtNumbers.Value, txtSpecial.Value, txtExpiry.Value, txtLock.Value) = 0 Then
+                Me.Close()
+            Else
+                MsgBox(cSettings.GetLastError(), vbCritical, "Error Save")
+                Exit Sub
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message, vbCritical, "Error Save")
+        End Try
 
     End Sub
 

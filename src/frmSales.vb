@@ -197,6 +197,8 @@ Public Class frmSales
         CustTable = mSession.GetData("select custname from customers where custid='" & txtCustID.Text.Replace("'", "''") & "'")
         If CustTable.Rows.Count > 0 Then
             txtCustName.Text = CustTable.Rows(0)(0).ToString()
+        Else
+            txtCustName.Text = ""
         End If
         CustTable.Dispose()
     End Sub
@@ -415,7 +417,7 @@ Public Class frmSales
             Dim InvType As FBR.enumInvoiceType = FBR.enumInvoiceType.New_Invoice
             Dim PayMode As FBR.enumPaymentMode = FBR.enumPaymentMode.Cash
 
-            If cboModeOfPayment.SelectedText.ToLower.Contains("credit") Then
+            If cboModeOfPayment.Text.ToLower.Contains("credit") Then
                 InvType = FBR.enumInvoiceType.Debit_Invoice
             End If
             ' NewBillNo is read here and again when the header is built. Both reads must give the
@@ -471,7 +473,7 @@ Public Class frmSales
                 .Item("CustName") = Me.txtCustName.Text
                 .Item("UserName") = mSession.UserID
                 .Item("SysDate") = Now.Date
-                .Item("SysTime") = Format(Now, "hh:mm:ss")
+                .Item("SysTime") = Format(Now, "HH:mm:ss")
                 .Item("TSlipNo") = 0
                 .Item("CSlipNo") = 0
                 .Item("Approval") = Me.txtApproval.Text
@@ -890,7 +892,7 @@ Public Class frmSales
             ElseIf col >= 0 And col <= 2 Then
                 grdSales.CurrentCell = grdSales.Item(3, row)
             ElseIf col = 3 Then
-                grdSales.CurrentCell = grdSales.Item(0, row + 1)
+                If row < grdSales.Rows.Count - 1 Then grdSales.CurrentCell = grdSales.Item(0, row + 1)
             Else
                 grdSales.CurrentCell = grdSales.Item(col + 1, row)
             End If

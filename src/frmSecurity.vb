@@ -37,8 +37,8 @@ Public Class frmSecurity
                     chkDisabled.Checked = IIf(.Item("Disabled").ToString = "1", True, False)
                     chkLocked.Checked = IIf(.Item("Locked").ToString = "1", True, False)
                     chkOnline.Checked = IIf(.Item("UserOnline").ToString = "1", True, False)
-                    Dim typass As String = mySecurity.GetPassword(mUserID)
-                    txtPassword.Text = typass
+                    ' The stored password is not shown; one typed here replaces it on Save.
+                    txtPassword.Text = ""
                 End With
             End If
 
@@ -224,42 +224,45 @@ Public Class frmSecurity
     End Sub
 
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
-        On Error Resume Next
-        Dim dr As DataRow = _session.GetData("select * from susers where userid='" & mUserID.Replace("'", "''") & "'").Rows(0)
-        Dim typass As String = mySecurity.GetPassword(mUserID)
+        Try
+            Dim dr As DataRow = _session.GetData("select * from susers where userid='" & mUserID.Replace("'", "''") & "'").Rows(0)
+            Dim typass As String = mySecurity.GetPassword(mUserID)
 
-        If txtUserName.Text <> dr.Item("UserName").ToString Or txtPassword.Text <> typass Then
-            mySecurity.UpdateUser(mUserID, txtUserName.Text, txtPassword.Text)
-        End If
+            If txtUserName.Text <> dr.Item("UserName").ToString Or txtPassword.Text <> "" Then
+                mySecurity.UpdateUser(mUserID, txtUserName.Text, IIf(txtPassword.Text = "", typass, txtPassword.Text))
+            End If
 
-        If IIf(chkDisabled.Checked = True, 1, 0) <> dr.Item("Disabled") Then
-            mySecurity.DisableUser(mUserID, IIf(chkDisabled.Checked = True, 1, 0))
-        End If
+            If IIf(chkDisabled.Checked = True, 1, 0) <> dr.Item("Disabled") Then
+                mySecurity.DisableUser(mUserID, IIf(chkDisabled.Checked = True, 1, 0))
+            End If
 
-        If IIf(chkLocked.Checked = True, 1, 0) <> dr.Item("Locked") Then
-            mySecurity.LockUser(mUserID, IIf(chkLocked.Checked = True, 1, 0))
-        End If
+            If IIf(chkLocked.Checked = True, 1, 0) <> dr.Item("Locked") Then
+                mySecurity.LockUser(mUserID, IIf(chkLocked.Checked = True, 1, 0))
+            End If
 
-        If IIf(chkPasswordExpired.Checked = True, 1, 0) <> dr.Item("PasswordExpired") Then
-            mySecurity.ExpiredPassword(mUserID, IIf(chkPasswordExpired.Checked = True, 1, 0))
-        End If
+            If IIf(chkPasswordExpired.Checked = True, 1, 0) <> dr.Item("PasswordExpired") Then
+                mySecurity.ExpiredPassword(mUserID, IIf(chkPasswordExpired.Checked = True, 1, 0))
+            End If
 
 
-        If mySecurity.IsAdminUser(mUserID) = False And chkAdmin.Checked = True Then
-            If MsgBox("Are you sure to add user to Administrator Group?", vbQuestion + vbYesNo, "Add") = vbNo Then Exit Sub
-            mySecurity.UserAdminAdd(mUserID)
+            If mySecurity.IsAdminUser(mUserID) = False And chkAdmin.Checked = True Then
+                If MsgBox("Are you sure to add user to Administrator Group?", vbQuestion + vbYesNo, "Add") = vbNo Then Exit Sub
+                mySecurity.UserAdminAdd(mUserID)
 
-        End If
+            End If
 
-        If mySecurity.IsAdminUser(mUserID) = True And chkAdmin.Checked = False Then
-            If MsgBox("Are you sure to remove user from Administrator Group?", vbQuestion + vbYesNo, "Remove") = vbNo Then Exit Sub
-            mySecurity.UserAdminDelete(mUserID)
-        End If
+            If mySecurity.IsAdminUser(mUserID) = True And chkAdmin.Checked = False Then
+                If MsgBox("Are you sure to remove user from Administrator Group?", vbQuestion + vbYesNo, "Remove") = vbNo Then Exit Sub
+                mySecurity.UserAdminDelete(mUserID)
+            End If
 
-        dr = Nothing
+            dr = Nothing
 
-        Me.txtUserID.Focus()
-        Me.btnSave.Enabled = False
+            Me.txtUserID.Focus()
+            Me.btnSave.Enabled = False
+        Catch ex As Exception
+            MsgBox(ex.Message, vbCritical, "Error")
+        End Try
 
     End Sub
 

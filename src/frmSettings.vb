@@ -89,7 +89,7 @@ Public Class frmSettings
                 r("bgimage") = Common.ImageToBytes(fileBG)
             End If
 
-            m.Save(tb)
+            If m.Save(tb) <> 0 Then Throw New Exception(m.GetLastError)
             mSession.RefreshDecimals()
             MsgBox("Data saved.", vbInformation + vbOKOnly, "Save")
         Catch ex As Exception
@@ -100,7 +100,11 @@ Public Class frmSettings
     Private Sub btnResetLogo_Click(sender As Object, e As EventArgs) Handles btnResetLogo.Click
         ' This clears both pictures in every row, not just the logo.
         mSession.ExecuteNonQuery("update appsetup set companylogo=null, bgimage=null")
-        ' fileLogo and fileBG keep their paths, so a later Save stores those pictures again.
+        ' The picked files are forgotten, so a later Save keeps the pictures cleared.
+        fileLogo = ""
+        fileBG = ""
+        picLogo.Image = Nothing
+        picBG.Image = Nothing
         frmSettings_Load(Nothing, Nothing)
     End Sub
 
@@ -111,8 +115,8 @@ Public Class frmSettings
         With SaveFileDialog1
             .Filter = "JPG files|*.jpg|GIF files|*.gif|BMP files|*.bmp|ALL Files|*.*"
             .FilterIndex = 0
-            .ShowDialog()
-            If .FileName <> "" Then
+            If .ShowDialog() <> DialogResult.OK Then Exit Sub
+            If .FileName <> "" AndAlso picLogo.Image IsNot Nothing Then
                 picLogo.Image.Save(.FileName)
             End If
         End With
@@ -122,8 +126,8 @@ Public Class frmSettings
         With SaveFileDialog1
             .Filter = "JPG files|*.jpg|GIF files|*.gif|BMP files|*.bmp|ALL Files|*.*"
             .FilterIndex = 0
-            .ShowDialog()
-            If .FileName <> "" Then
+            If .ShowDialog() <> DialogResult.OK Then Exit Sub
+            If .FileName <> "" AndAlso picBG.Image IsNot Nothing Then
                 picBG.Image.Save(.FileName)
             End If
         End With

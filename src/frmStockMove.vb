@@ -35,8 +35,8 @@ Public Class frmStockMove
         On Error Resume Next
 
 
-        Dim dTotQty As Single = 0
-        Dim dTotAmt As Single = 0
+        Dim dTotQty As Double = 0
+        Dim dTotAmt As Double = 0
 
         For Each mRow As DataGridViewRow In grdDet.Rows
             dTotQty += mRow.Cells("qty1").Value
@@ -64,7 +64,8 @@ Public Class frmStockMove
             Dim x As Integer = e.CellBounds.Left + (e.CellBounds.Width - w) / 2
             Dim y As Integer = e.CellBounds.Top + (e.CellBounds.Height - h) / 2
 
-            e.Graphics.DrawImage(My.Resources.find, New Rectangle(x, y, w, h))
+            e.Graphics.DrawImage(SearchImage, New Rectangle(x, y, w, h))
+            SearchImage.Dispose()
             ' Handled stops the grid from painting the cell again over the icon.
             e.Handled = True
 
@@ -91,6 +92,7 @@ Public Class frmStockMove
                         mRow.Cells("rate").Value = Itm.Cost
                         mRow.Cells("amount1").Value = mRow.Cells("qty1").Value * mRow.Cells("rate").Value
                         mRow.Cells("price").Value = Itm.ITEMRATE
+                        mRow.ErrorText = ""
                     Else
                         mRow.Cells("descp").Value = ""
                         mRow.Cells("qty1").Value = 0
@@ -101,7 +103,7 @@ Public Class frmStockMove
                     End If
 
                 End If
-            Case "qty", "rate"
+            Case "qty1", "rate"
                 mRow.Cells("amount1").Value = mRow.Cells("qty1").Value * mRow.Cells("rate").Value
             Case Else
 
@@ -150,6 +152,8 @@ Public Class frmStockMove
                 With grdDet.CurrentRow
                     If .Cells(3).Value = 0 Then
                         .ErrorText = "Qty. must be entered."
+                    ElseIf .ErrorText = "Qty. must be entered." Then
+                        .ErrorText = ""
                     End If
                     ' The amount is rounded to 3 decimals, e.g. 3 × 0.3337 = 1.0011 gives 1.001.
                     ' Cells are addressed by index: 3 is Qty, 5 is Rate, 6 is Amount.

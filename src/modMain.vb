@@ -44,14 +44,14 @@ Class ERP
         Dim Script() As String
         Con.ConnectionString = Common.GetDorroLorConnectionString()
         Con.Open()
-        ' The split is case-sensitive and cuts at every "GO" in the text, not only on separator
-        ' lines.
-        Script = Split(dbScript, "GO")
+        ' Batches are cut at lines that hold only GO, as in T-SQL scripts.
+        Script = System.Text.RegularExpressions.Regex.Split(dbScript, "^\s*GO\s*$", System.Text.RegularExpressions.RegexOptions.Multiline Or System.Text.RegularExpressions.RegexOptions.IgnoreCase)
         For Each LastCommand In Script
             cmd = New SqlClient.SqlCommand(LastCommand, Con)
             cmd.ExecuteNonQuery()
             cmd.Dispose()
         Next
+        Con.Close()
 
     End Sub
 End Class
@@ -129,8 +129,8 @@ Public Class FBR
     End Enum
     Private mLastError As String
     ''' <summary>
-    ''' Every amount and quantity passed in is stored into Integer properties, so values round half
-    ''' to even: 99.5 becomes 100, 98.5 becomes 98, and a quantity of 0.5 becomes 0.
+    ''' Amounts and quantities are sent as they are, with their fractions: a quantity of 0.5 stays
+    ''' 0.5.
     ''' </summary>
     Function GetFBRInvoiceNo(BillNo As String, CustomerName As String, ByVal TotalBillAmt As Single, ByVal TotalQty As Single, ByVal Discount As Single, PaymentMode As enumPaymentMode, InvoiceType As enumInvoiceType, TotalTaxCharged As Single, ByVal grdSales As DataGridView) As String
         'BuyerCNIC = always  "":
@@ -271,12 +271,12 @@ Public Class FBR_Invoice
     Property BuyerCNIC As String
     Property BuyerName As String
     Property BuyerPhoneNumber As String
-    Property TotalBillAmount As Integer
-    Property TotalQuantity As Integer
-    Property TotalSaleValue As Integer
-    Property TotalTaxCharged As Integer
-    Property Discount As Integer
-    Property FurtherTax As Integer
+    Property TotalBillAmount As Decimal
+    Property TotalQuantity As Decimal
+    Property TotalSaleValue As Decimal
+    Property TotalTaxCharged As Decimal
+    Property Discount As Decimal
+    Property FurtherTax As Decimal
     Property PaymentMode As Integer
     Property RefUSIN As Object
     Property InvoiceType As Integer
@@ -286,14 +286,14 @@ End Class
 Public Class Item
     Property ItemCode As String
     Property ItemName As String
-    Property Quantity As Integer
+    Property Quantity As Decimal
     Property PCTCode As String
-    Property TaxRate As Integer
-    Property SaleValue As Integer
-    Property TotalAmount As Integer
-    Property TaxCharged As Integer
-    Property Discount As Integer
-    Property FurtherTax As Integer
+    Property TaxRate As Decimal
+    Property SaleValue As Decimal
+    Property TotalAmount As Decimal
+    Property TaxCharged As Decimal
+    Property Discount As Decimal
+    Property FurtherTax As Decimal
     Property InvoiceType As Integer
     Property RefUSIN As String
 End Class

@@ -1,6 +1,8 @@
 Public Class ucTable
 
   Dim IsLoading As Boolean = False
+  ' The table whose rows the grid holds; Save writes to it, not to a table picked since.
+  Dim LoadedTable As String = ""
 
   Private Sub frmTable_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
     On Error Resume Next
@@ -59,7 +61,7 @@ Public Class ucTable
                 If r.ItemArray.All(Function(v) IsDBNull(v)) Then r.Delete()
             Next
 
-            Dim md As New MasterData(mSession, lstTable.SelectedValue)
+            Dim md As New MasterData(mSession, LoadedTable)
             md.Save(dataSource.DataSource)
             If md.GetLastError <> "" Then
                 Clipboard.SetText(md.GetLastError)
@@ -83,7 +85,7 @@ Public Class ucTable
         Exit For
       End If
       If i > 0 Then
-        s += IIf(s = "", "", ",") & lstCols.Items(i).ToString
+        s += IIf(s = "", "", ",") & "[" & lstCols.Items(i).ToString & "]"
       End If
     Next
 
@@ -120,10 +122,11 @@ Public Class ucTable
             rws = "top " & txtRows.Text
         End If
 
-        Dim qry As String = "select " & rws & " " & GetCheckedCols() & " from " & lstTable.SelectedValue
+        Dim qry As String = "select " & rws & " " & GetCheckedCols() & " from [" & lstTable.SelectedValue & "]"
         If txtFilter.Text <> "" Then qry = qry & " where " & txtFilter.Text
 
         dataSource.DataSource = mSession.GetData(qry)
+        LoadedTable = lstTable.SelectedValue
         grdTable.DataSource = dataSource
 
         grdTable.AutoResizeColumns()
