@@ -65,6 +65,13 @@ Public Class BackOfficeTests
             insert into icloc values (1, 'Store', 'ST'); insert into icledg values (1, 'A1', 10, 1000);
             insert into icledg values (1, 'A1', -4, -400); insert into icledg values (1, 'A2', 0, 0)")
         NorvaRix.mSession.ExecuteNonQuery("insert into mf (ItemID, Descp) values ('OLD', 'Gone'); insert into iciloc (ITEMNO) values ('OLD')")
+        ' With no price list picked the read fails, and delete-all leaves the items as they are.
+        Assert.AreNotEqual("", Import(Sub(frm)
+                                          frm.lstPriceList.SelectedIndex = -1
+                                          frm.dtpDate.Checked = False
+                                          frm.chkDeleteItems.Checked = True
+                                      End Sub))
+        Assert.AreEqual({"OLD|Gone"}, Rows(Pos("select ItemID, Descp from mf")))
         Assert.AreEqual("", Import(Sub(frm)
                                        Assert.AreEqual("Import from DorroLor", frm.Text)
                                        frm.lstPriceList.SelectedValue = "RET"
@@ -182,6 +189,8 @@ Public Class BackOfficeTests
             frm.dtpDate.Value = Day
             frm.btnExpFiles.PerformClick()
             Assert.IsTrue(IO.File.Exists(file))
+            ' The file's own day is imported and summed, whatever day the picker shows.
+            frm.dtpDate.Value = Day.AddDays(1)
             Using dlg2 = FileDialog(file)
                 frm.btnImportDB.PerformClick()
             End Using

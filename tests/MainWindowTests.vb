@@ -43,6 +43,12 @@ Public Class MainWindowTests
         Dim tree = TreeOfMainWindow()
         Assert.AreEqual({"S01"}, MenuCodes().Where(Function(c) tree.Nodes.Find(c, True).Length > 0).ToArray())
         Assert.AreEqual("You are not authorised to open R04.", NorvaRix.OpenTCode("R04"))
+        ' The dashboard for users without DBD rights shows only the buttons of granted codes.
+        Using host As New Form, d As New NorvaRix.Dashboard2
+            host.Controls.Add(d)
+            host.Show()
+            Assert.AreEqual({"btnS01"}, d.Controls.OfType(Of Button).Where(Function(b) b.Visible).Select(Function(b) b.Name).ToArray())
+        End Using
     End Sub
 
     <Test>

@@ -266,6 +266,23 @@ Public Class MasterDataTests
         f.txtFilter1.Text = "100"
         Filter(f, "Keywords", "Contains", "tea")
         Assert.AreEqual("T2", Rows(f.lstFinder, "ItemID"))
+        ' All three rows filled, then the first cleared: the rows still enabled are joined alone.
+        f.cboFilterBy2.SelectedItem = "Descp"
+        f.cboFilterType2.SelectedItem = "Contains"
+        f.txtFilter2.Text = "bag"
+        Filter(f, "Keywords", "Contains", "")
+        Assert.AreEqual("T2", Rows(f.lstFinder, "ItemID"))
+    End Sub
+
+    ' A key of two columns is written once each: "DiscountID=4,UserID=ann".
+    <Test>
+    Public Sub AuditLogKeysTheRowByEachKeyColumnOnce()
+        Exec("insert into AuditLogTables (TableName) values ('DiscountUsers')")
+        Dim md As New MasterData(mSession, "DiscountUsers")
+        Dim dt = md.GetData()
+        dt.Rows.Add(4, "ann")
+        Assert.AreEqual(0, md.Save(dt), md.GetLastError)
+        Assert.AreEqual("DiscountID=4,UserID=ann", Scalar("select distinct PK from AuditLog where TableName = 'DiscountUsers'"))
     End Sub
 
     <Test>
@@ -299,6 +316,10 @@ Public Class MasterDataTests
         u.grdTable.CurrentCell = u.grdTable("BrandName", 0)
         u.grdTable.BeginEdit(True)
         u.grdTable.EditingControl.Text = "After"
+        ' Another table picked in the list without loading it: Save still writes the loaded one.
+        u.txtTable.Text = ""
+        u.btnGet.PerformClick()
+        Assert.AreNotEqual("Brands", u.lstTable.SelectedValue)
         u.btnSave.PerformClick()
         Assert.AreEqual("1 After", Scalar("select cast(count(*) as varchar) + ' ' + max(BrandName) from Brands"))
     End Sub

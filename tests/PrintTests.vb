@@ -61,10 +61,13 @@ Public Class PrintTests
     <Test>
     Public Sub DirectLayoutPrintsTheBillLineByLine()
         SaveBill(NorvaRix.enum_InvoiceFormat.enum_Direct)
+        ' Taxed, with no FBR invoice number: no POS fee line and none in the net.
+        NorvaRix.mSession.ExecuteNonQuery("update dsale set TaxAmt = 10 where ItemId = 'ITM1'")
         Dim text = PrintedText(Sub() Call New NorvaRix.DirectPrint().PrintBill(7), False)
         StringAssert.Contains("Blue Widget", text)
         StringAssert.Contains("Red Gadget", text)
         StringAssert.IsMatch("Net Amount to be\s+(paid\s+)?575", text)
+        StringAssert.DoesNotContain("POS Service Fee", text)
     End Sub
 
     <Test>

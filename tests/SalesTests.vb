@@ -283,6 +283,24 @@ Public Class SalesTests
     End Sub
 
     <Test>
+    Public Sub UnknownCustomerIDClearsTheNameAndEnterOnTheLastQuantityStays()
+        Exec("insert into Customers (CustID, CustName) values ('5', 'Ann')")
+        Dim f = Opened(Of frmSales)("S01")
+        Dim leave = Sub() GetType(Control).GetMethod("OnLostFocus", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.txtCustID, {EventArgs.Empty})
+        f.txtCustID.Text = "5"
+        leave()
+        Assert.AreEqual("Ann", f.txtCustName.Text)
+        f.txtCustID.Text = "6"
+        leave()
+        Assert.AreEqual("", f.txtCustName.Text)
+        ' Scan -> Qty mode: Enter in the last row's quantity (the grid's KeyDown) keeps the cell.
+        f.ScanQtyToolStripMenuItem.PerformClick()
+        f.grdSales.CurrentCell = f.grdSales("Qty1", f.grdSales.RowCount - 1)
+        GetType(frmSales).GetMethod("grdSales_KeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {f.grdSales, New KeyEventArgs(Keys.Enter)})
+        Assert.AreEqual(f.grdSales.RowCount - 1, f.grdSales.CurrentCell.RowIndex)
+    End Sub
+
+    <Test>
     Public Sub EmptyBillIsNotSaved()
         Opened(Of frmSales)("S01").btnSave.PerformClick()
         Assert.AreEqual({"Empty bill cannot be saved."}, boxes.Texts)

@@ -54,8 +54,13 @@ Public Class SecurityTests
         Dim options As New NorvaRix.frmPswdOptions
         options.Show()
         options.txtLength.Text = "6" : options.txtUpper.Text = "1" : options.txtLower.Text = "0" : options.txtNumbers.Text = "1"
-        options.txtSpecial.Text = "0" : options.txtExpiry.Text = "30" : options.txtLock.Text = "3"
+        options.txtSpecial.Text = "0" : options.txtExpiry.Text = "99999999999" : options.txtLock.Text = "3"
         Using boxes As New MsgBoxes(DialogResult.OK)
+            ' A number too large for the setting is an error shown; the dialog stays open.
+            options.btnSave.PerformClick()
+            Assert.AreEqual(1, boxes.Texts.Count)
+            Assert.IsTrue(options.Visible)
+            options.txtExpiry.Text = "30"
             options.btnSave.PerformClick()
             options.Close()
             Dim f As New NorvaRix.frmChangePswd
@@ -70,6 +75,59 @@ Public Class SecurityTests
         End Using
         Assert.IsFalse(NorvaRix.PasswordMustChanged)
         Assert.AreEqual("Abcdef1", NorvaRix.mSecurity.GetPassword("admin"))
+    End Sub
+
+    <Test>
+    Public Sub RememberedPasswordIsStoredProtectedAndFilledInAgain()
+        TestDb.Open()
+        Dim remembered = GetSetting("ARIAPP", "Login", "User", "admin")
+        Dim login As New NorvaRix.frmLogin
+        login.Show()
+        login.UsernameTextBox.Text = "admin"
+        login.PasswordTextBox.Text = "admin"
+        login.chkRem.Checked = True
+        login.OK.PerformClick()
+        login.Close()
+        NorvaRix.My.Forms.frmMain.Hide()
+        Dim stored = GetSetting("ARIAPP", "Login", "Pswd", "")
+        Dim again As New NorvaRix.frmLogin
+        again.Show()
+        Dim filled = again.PasswordTextBox.Text
+        again.Close()
+        SaveSetting("ARIAPP", "Login", "Rem", "False")
+        SaveSetting("ARIAPP", "Login", "Pswd", "")
+        SaveSetting("ARIAPP", "Login", "User", remembered)
+        Assert.IsFalse(stored.Contains("admin"), stored)
+        Assert.AreEqual("admin", filled)
+    End Sub
+
+    ' J49: the user's password is not shown; Save keeps it unless a new one is typed, and an
+    ' unknown user ID is an error shown.
+    <Test>
+    Public Sub UserFormKeepsThePasswordHiddenAndShowsSaveErrors()
+        TestDb.Open()
+        NorvaRix.mSecurity.AddUser("clerk", "Clerk", "pw")
+        Dim f As New NorvaRix.frmSecurity(NorvaRix.mSession)
+        f.Show()
+        f.txtUserID.SelectedValue = "clerk"
+        f.btnRef.PerformClick()
+        Assert.AreEqual({"Clerk", ""}, {f.txtUserName.Text, f.txtPassword.Text})
+        f.txtUserName.Text = "Clerk Two"
+        f.btnSave.PerformClick()
+        Assert.AreEqual("pw", NorvaRix.mSecurity.GetPassword("clerk"))
+        f.txtPassword.Text = "new"
+        f.btnSave.PerformClick()
+        Assert.AreEqual("new", NorvaRix.mSecurity.GetPassword("clerk"))
+        Assert.AreEqual("Clerk Two", NorvaRix.mSession.GetUser("clerk").Rows(0)("UserName"))
+        Using boxes As New MsgBoxes(DialogResult.OK)
+            f.txtUserID.Text = "ghost"
+            f.btnRef.PerformClick()
+            f.txtUserName.Text = "Ghost"
+            f.btnSave.PerformClick()
+            Assert.AreEqual(1, boxes.Texts.Count)
+            Assert.IsTrue(f.btnSave.Enabled)
+        End Using
+        f.Close()
     End Sub
 
     <Test>

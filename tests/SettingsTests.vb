@@ -69,6 +69,7 @@ Public Class SettingsTests
     Public Sub OptionsSaveSetupSettingsAndPicturesThatComeBackOnReopening()
         TestDb.Open()
         Dim logo = Picture(Color.Red), bg = Picture(Color.Blue)
+        Call New NorvaRix.MyXml().Save(New NorvaRix.Setup_Info With {.FBR_REST_Uri = "http://localhost:8524/other"})
         Dim frm As New NorvaRix.frmOptions
         frm.Show()
         Assert.IsFalse(frm.txtCompanyName.ReadOnly, "no valid licence can be had here")
@@ -91,7 +92,7 @@ Public Class SettingsTests
         Assert.AreEqual(IO.File.ReadAllBytes(bg), app(1))
         Dim xml As New Xml.XmlDocument
         xml.Load("settings.xml")
-        Assert.AreEqual({"North Branch", "17", "3"}, {"BranchName", "SalesTax", "InvoiceFormat"}.Select(Function(n) xml.DocumentElement(n).InnerText))
+        Assert.AreEqual({"North Branch", "17", "3", "http://localhost:8524/other"}, {"BranchName", "SalesTax", "InvoiceFormat", "FBR_REST_Uri"}.Select(Function(n) xml.DocumentElement(n).InnerText))
 
         frm = New NorvaRix.frmOptions
         frm.Show()

@@ -49,7 +49,8 @@ Public Class StockTests
             frm.txtVendorID.Text = "7"
             frm.btnSave.PerformClick()
             frm.Close()
-            frm = StockMove(1, {New String() {"111", "Qty1", "3"}})
+            ' A quantity left at 0 and then corrected: the line is saved.
+            frm = StockMove(1, {New String() {"111", "Qty1", "0", "Qty1", "3"}})
             Assert.IsTrue(frm.cboToLoc.Visible)
             Assert.IsFalse(frm.txtVendorID.Visible)
             Assert.AreEqual(60, frm.grdDet.Rows(0).Cells("Rate").Value, "cost from the last receipt")
