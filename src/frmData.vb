@@ -35,7 +35,7 @@ Public Class frmData
             ' before it is saved; EndEdit commits a row still being added (Mono's grid does not).
             txtFind.Focus()
             bs.EndEdit()
-            data.Save(bs.DataSource)
+            If data.Save(bs.DataSource) <> 0 Then Throw New Exception(data.GetLastError)
             sBar.Text = "Data has been saved successfully."
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Save Error")

@@ -119,6 +119,17 @@ Public Class MasterDataTests
             Dim cols = f.grdData.Columns
             Assert.AreEqual(t(3), Scalar("select " & cols(1).Name & " from " & t(1) & " where " & cols(0).Name & " = '" & t(2) & "'"))
         Next
+        ' A row whose key is taken is not saved, and Save says so.
+        Dim d = Opened(Of frmData)("M04")
+        d.BindingNavigatorAddNewItem.PerformClick()
+        d.grdData.CurrentCell = d.grdData(0, 2)
+        d.grdData.Rows(2).Cells(0).Value = "1"
+        d.grdData.Rows(2).Cells(1).Value = "Again"
+        d.grdData.CurrentCell = d.grdData(0, 0)
+        d.btnSave.PerformClick()
+        Assert.AreNotEqual("Data has been saved successfully.", d.sBar.Text)
+        Assert.AreEqual(1, boxes.Texts.Count)
+        boxes.Texts.Clear()
     End Sub
 
     <Test>
