@@ -22,43 +22,45 @@ Partial Class Dashboard2
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.btnV01 = New System.Windows.Forms.Button()
-        Me.btnS03 = New System.Windows.Forms.Button()
+        Me.btnD4 = New System.Windows.Forms.Button()
+        Me.btnD3 = New System.Windows.Forms.Button()
         Me.btnS02 = New System.Windows.Forms.Button()
-        Me.btnS01 = New System.Windows.Forms.Button()
-        Me.btnM02 = New System.Windows.Forms.Button()
-        Me.btnM10 = New System.Windows.Forms.Button()
-        Me.btnM11 = New System.Windows.Forms.Button()
-        Me.btnM04 = New System.Windows.Forms.Button()
-        Me.btnR12 = New System.Windows.Forms.Button()
-        Me.btnR06 = New System.Windows.Forms.Button()
-        Me.btnR04 = New System.Windows.Forms.Button()
-        Me.btnR02 = New System.Windows.Forms.Button()
+        Me.btnD1 = New System.Windows.Forms.Button()
+        Me.btnD8 = New System.Windows.Forms.Button()
+        Me.btnD7 = New System.Windows.Forms.Button()
+        Me.btnD6 = New System.Windows.Forms.Button()
+        Me.btnD5 = New System.Windows.Forms.Button()
+        Me.btnD12 = New System.Windows.Forms.Button()
+        Me.btnD11 = New System.Windows.Forms.Button()
+        Me.btnD10 = New System.Windows.Forms.Button()
+        Me.btnD9 = New System.Windows.Forms.Button()
         Me.SuspendLayout()
         '
-        'btnV01
+        'btnD4
         '
-        Me.btnV01.BackColor = System.Drawing.Color.FromArgb(CType(CType(128, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(255, Byte), Integer))
-        Me.btnV01.Font = New System.Drawing.Font("Microsoft Sans Serif", 20.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.btnV01.ForeColor = System.Drawing.Color.White
-        Me.btnV01.Location = New System.Drawing.Point(619, 83)
-        Me.btnV01.Name = "btnV01"
-        Me.btnV01.Size = New System.Drawing.Size(164, 123)
-        Me.btnV01.TabIndex = 7
-        Me.btnV01.Text = "Visitors"
-        Me.btnV01.UseVisualStyleBackColor = False
+        Me.btnD4.BackColor = System.Drawing.Color.FromArgb(CType(CType(128, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(255, Byte), Integer))
+        Me.btnD4.Font = New System.Drawing.Font("Microsoft Sans Serif", 20.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnD4.ForeColor = System.Drawing.Color.White
+        Me.btnD4.Location = New System.Drawing.Point(619, 83)
+        Me.btnD4.Name = "btnD4"
+        Me.btnD4.Tag = "V01"
+        Me.btnD4.Size = New System.Drawing.Size(164, 123)
+        Me.btnD4.TabIndex = 7
+        Me.btnD4.Text = "Visitors"
+        Me.btnD4.UseVisualStyleBackColor = False
         '
-        'btnS03
+        'btnD3
         '
-        Me.btnS03.BackColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(0, Byte), Integer))
-        Me.btnS03.Font = New System.Drawing.Font("Microsoft Sans Serif", 20.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.btnS03.ForeColor = System.Drawing.Color.White
-        Me.btnS03.Location = New System.Drawing.Point(436, 83)
-        Me.btnS03.Name = "btnS03"
-        Me.btnS03.Size = New System.Drawing.Size(164, 123)
-        Me.btnS03.TabIndex = 6
-        Me.btnS03.Text = "Stock Move"
-        Me.btnS03.UseVisualStyleBackColor = False
+        Me.btnD3.BackColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.btnD3.Font = New System.Drawing.Font("Microsoft Sans Serif", 20.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnD3.ForeColor = System.Drawing.Color.White
+        Me.btnD3.Location = New System.Drawing.Point(436, 83)
+        Me.btnD3.Name = "btnD3"
+        Me.btnD3.Tag = "S03"
+        Me.btnD3.Size = New System.Drawing.Size(164, 123)
+        Me.btnD3.TabIndex = 6
+        Me.btnD3.Text = "Stock Move"
+        Me.btnD3.UseVisualStyleBackColor = False
         '
         'btnS02
         '
@@ -72,146 +74,155 @@ Partial Class Dashboard2
         Me.btnS02.Text = "Advance"
         Me.btnS02.UseVisualStyleBackColor = False
         '
-        'btnS01
+        'btnD1
         '
-        Me.btnS01.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(0, Byte), Integer))
-        Me.btnS01.Font = New System.Drawing.Font("Microsoft Sans Serif", 20.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.btnS01.ForeColor = System.Drawing.Color.White
-        Me.btnS01.Location = New System.Drawing.Point(68, 83)
-        Me.btnS01.Name = "btnS01"
-        Me.btnS01.Size = New System.Drawing.Size(164, 123)
-        Me.btnS01.TabIndex = 4
-        Me.btnS01.Text = "Sales"
-        Me.btnS01.UseVisualStyleBackColor = False
+        Me.btnD1.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.btnD1.Font = New System.Drawing.Font("Microsoft Sans Serif", 20.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnD1.ForeColor = System.Drawing.Color.White
+        Me.btnD1.Location = New System.Drawing.Point(68, 83)
+        Me.btnD1.Name = "btnD1"
+        Me.btnD1.Tag = "S01"
+        Me.btnD1.Size = New System.Drawing.Size(164, 123)
+        Me.btnD1.TabIndex = 4
+        Me.btnD1.Text = "Sales"
+        Me.btnD1.UseVisualStyleBackColor = False
         '
-        'btnM02
+        'btnD8
         '
-        Me.btnM02.BackColor = System.Drawing.Color.Green
-        Me.btnM02.Font = New System.Drawing.Font("Microsoft Sans Serif", 20.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.btnM02.ForeColor = System.Drawing.Color.White
-        Me.btnM02.Location = New System.Drawing.Point(619, 240)
-        Me.btnM02.Name = "btnM02"
-        Me.btnM02.Size = New System.Drawing.Size(164, 123)
-        Me.btnM02.TabIndex = 11
-        Me.btnM02.Text = "Items"
-        Me.btnM02.UseVisualStyleBackColor = False
+        Me.btnD8.BackColor = System.Drawing.Color.Green
+        Me.btnD8.Font = New System.Drawing.Font("Microsoft Sans Serif", 20.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnD8.ForeColor = System.Drawing.Color.White
+        Me.btnD8.Location = New System.Drawing.Point(619, 240)
+        Me.btnD8.Name = "btnD8"
+        Me.btnD8.Tag = "M02"
+        Me.btnD8.Size = New System.Drawing.Size(164, 123)
+        Me.btnD8.TabIndex = 11
+        Me.btnD8.Text = "Items"
+        Me.btnD8.UseVisualStyleBackColor = False
         '
-        'btnM10
+        'btnD7
         '
-        Me.btnM10.BackColor = System.Drawing.Color.Olive
-        Me.btnM10.Font = New System.Drawing.Font("Microsoft Sans Serif", 20.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.btnM10.ForeColor = System.Drawing.Color.White
-        Me.btnM10.Location = New System.Drawing.Point(436, 240)
-        Me.btnM10.Name = "btnM10"
-        Me.btnM10.Size = New System.Drawing.Size(164, 123)
-        Me.btnM10.TabIndex = 10
-        Me.btnM10.Text = "Sales Persons"
-        Me.btnM10.UseVisualStyleBackColor = False
+        Me.btnD7.BackColor = System.Drawing.Color.Olive
+        Me.btnD7.Font = New System.Drawing.Font("Microsoft Sans Serif", 20.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnD7.ForeColor = System.Drawing.Color.White
+        Me.btnD7.Location = New System.Drawing.Point(436, 240)
+        Me.btnD7.Name = "btnD7"
+        Me.btnD7.Tag = "M10"
+        Me.btnD7.Size = New System.Drawing.Size(164, 123)
+        Me.btnD7.TabIndex = 10
+        Me.btnD7.Text = "Sales Persons"
+        Me.btnD7.UseVisualStyleBackColor = False
         '
-        'btnM11
+        'btnD6
         '
-        Me.btnM11.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(0, Byte), Integer))
-        Me.btnM11.Font = New System.Drawing.Font("Microsoft Sans Serif", 20.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.btnM11.ForeColor = System.Drawing.Color.White
-        Me.btnM11.Location = New System.Drawing.Point(253, 240)
-        Me.btnM11.Name = "btnM11"
-        Me.btnM11.Size = New System.Drawing.Size(164, 123)
-        Me.btnM11.TabIndex = 9
-        Me.btnM11.Text = "Brand Items"
-        Me.btnM11.UseVisualStyleBackColor = False
+        Me.btnD6.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.btnD6.Font = New System.Drawing.Font("Microsoft Sans Serif", 20.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnD6.ForeColor = System.Drawing.Color.White
+        Me.btnD6.Location = New System.Drawing.Point(253, 240)
+        Me.btnD6.Name = "btnD6"
+        Me.btnD6.Tag = "M11"
+        Me.btnD6.Size = New System.Drawing.Size(164, 123)
+        Me.btnD6.TabIndex = 9
+        Me.btnD6.Text = "Brand Items"
+        Me.btnD6.UseVisualStyleBackColor = False
         '
-        'btnM04
+        'btnD5
         '
-        Me.btnM04.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(0, Byte), Integer))
-        Me.btnM04.Font = New System.Drawing.Font("Microsoft Sans Serif", 20.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.btnM04.ForeColor = System.Drawing.Color.White
-        Me.btnM04.Location = New System.Drawing.Point(68, 240)
-        Me.btnM04.Name = "btnM04"
-        Me.btnM04.Size = New System.Drawing.Size(164, 123)
-        Me.btnM04.TabIndex = 8
-        Me.btnM04.Text = "Brands"
-        Me.btnM04.UseVisualStyleBackColor = False
+        Me.btnD5.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.btnD5.Font = New System.Drawing.Font("Microsoft Sans Serif", 20.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnD5.ForeColor = System.Drawing.Color.White
+        Me.btnD5.Location = New System.Drawing.Point(68, 240)
+        Me.btnD5.Name = "btnD5"
+        Me.btnD5.Tag = "M04"
+        Me.btnD5.Size = New System.Drawing.Size(164, 123)
+        Me.btnD5.TabIndex = 8
+        Me.btnD5.Text = "Brands"
+        Me.btnD5.UseVisualStyleBackColor = False
         '
-        'btnR12
+        'btnD12
         '
-        Me.btnR12.BackColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
-        Me.btnR12.Font = New System.Drawing.Font("Microsoft Sans Serif", 20.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.btnR12.ForeColor = System.Drawing.Color.White
-        Me.btnR12.Location = New System.Drawing.Point(619, 396)
-        Me.btnR12.Name = "btnR12"
-        Me.btnR12.Size = New System.Drawing.Size(164, 123)
-        Me.btnR12.TabIndex = 15
-        Me.btnR12.Text = "Barcode Printing"
-        Me.btnR12.UseVisualStyleBackColor = False
+        Me.btnD12.BackColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.btnD12.Font = New System.Drawing.Font("Microsoft Sans Serif", 20.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnD12.ForeColor = System.Drawing.Color.White
+        Me.btnD12.Location = New System.Drawing.Point(619, 396)
+        Me.btnD12.Name = "btnD12"
+        Me.btnD12.Tag = "R12"
+        Me.btnD12.Size = New System.Drawing.Size(164, 123)
+        Me.btnD12.TabIndex = 15
+        Me.btnD12.Text = "Barcode Printing"
+        Me.btnD12.UseVisualStyleBackColor = False
         '
-        'btnR06
+        'btnD11
         '
-        Me.btnR06.BackColor = System.Drawing.Color.FromArgb(CType(CType(128, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(0, Byte), Integer))
-        Me.btnR06.Font = New System.Drawing.Font("Microsoft Sans Serif", 20.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.btnR06.ForeColor = System.Drawing.Color.White
-        Me.btnR06.Location = New System.Drawing.Point(436, 396)
-        Me.btnR06.Name = "btnR06"
-        Me.btnR06.Size = New System.Drawing.Size(164, 123)
-        Me.btnR06.TabIndex = 14
-        Me.btnR06.Text = "User Sales"
-        Me.btnR06.UseVisualStyleBackColor = False
+        Me.btnD11.BackColor = System.Drawing.Color.FromArgb(CType(CType(128, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.btnD11.Font = New System.Drawing.Font("Microsoft Sans Serif", 20.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnD11.ForeColor = System.Drawing.Color.White
+        Me.btnD11.Location = New System.Drawing.Point(436, 396)
+        Me.btnD11.Name = "btnD11"
+        Me.btnD11.Tag = "R06"
+        Me.btnD11.Size = New System.Drawing.Size(164, 123)
+        Me.btnD11.TabIndex = 14
+        Me.btnD11.Text = "User Sales"
+        Me.btnD11.UseVisualStyleBackColor = False
         '
-        'btnR04
+        'btnD10
         '
-        Me.btnR04.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.btnR04.Font = New System.Drawing.Font("Microsoft Sans Serif", 20.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.btnR04.ForeColor = System.Drawing.Color.White
-        Me.btnR04.Location = New System.Drawing.Point(253, 396)
-        Me.btnR04.Name = "btnR04"
-        Me.btnR04.Size = New System.Drawing.Size(164, 123)
-        Me.btnR04.TabIndex = 13
-        Me.btnR04.Text = "Stocks"
-        Me.btnR04.UseVisualStyleBackColor = False
+        Me.btnD10.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.btnD10.Font = New System.Drawing.Font("Microsoft Sans Serif", 20.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnD10.ForeColor = System.Drawing.Color.White
+        Me.btnD10.Location = New System.Drawing.Point(253, 396)
+        Me.btnD10.Name = "btnD10"
+        Me.btnD10.Tag = "R04"
+        Me.btnD10.Size = New System.Drawing.Size(164, 123)
+        Me.btnD10.TabIndex = 13
+        Me.btnD10.Text = "Stocks"
+        Me.btnD10.UseVisualStyleBackColor = False
         '
-        'btnR02
+        'btnD9
         '
-        Me.btnR02.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.btnR02.Font = New System.Drawing.Font("Microsoft Sans Serif", 20.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.btnR02.ForeColor = System.Drawing.Color.White
-        Me.btnR02.Location = New System.Drawing.Point(68, 396)
-        Me.btnR02.Name = "btnR02"
-        Me.btnR02.Size = New System.Drawing.Size(164, 123)
-        Me.btnR02.TabIndex = 12
-        Me.btnR02.Text = "Items Listing"
-        Me.btnR02.UseVisualStyleBackColor = False
+        Me.btnD9.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.btnD9.Font = New System.Drawing.Font("Microsoft Sans Serif", 20.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnD9.ForeColor = System.Drawing.Color.White
+        Me.btnD9.Location = New System.Drawing.Point(68, 396)
+        Me.btnD9.Name = "btnD9"
+        Me.btnD9.Tag = "R02"
+        Me.btnD9.Size = New System.Drawing.Size(164, 123)
+        Me.btnD9.TabIndex = 12
+        Me.btnD9.Text = "Items Listing"
+        Me.btnD9.UseVisualStyleBackColor = False
         '
         'Dashboard2
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.Controls.Add(Me.btnR12)
-        Me.Controls.Add(Me.btnR06)
-        Me.Controls.Add(Me.btnR04)
-        Me.Controls.Add(Me.btnR02)
-        Me.Controls.Add(Me.btnM02)
-        Me.Controls.Add(Me.btnM10)
-        Me.Controls.Add(Me.btnM11)
-        Me.Controls.Add(Me.btnM04)
-        Me.Controls.Add(Me.btnV01)
-        Me.Controls.Add(Me.btnS03)
+        Me.Controls.Add(Me.btnD12)
+        Me.Controls.Add(Me.btnD11)
+        Me.Controls.Add(Me.btnD10)
+        Me.Controls.Add(Me.btnD9)
+        Me.Controls.Add(Me.btnD8)
+        Me.Controls.Add(Me.btnD7)
+        Me.Controls.Add(Me.btnD6)
+        Me.Controls.Add(Me.btnD5)
+        Me.Controls.Add(Me.btnD4)
+        Me.Controls.Add(Me.btnD3)
         Me.Controls.Add(Me.btnS02)
-        Me.Controls.Add(Me.btnS01)
+        Me.Controls.Add(Me.btnD1)
         Me.Name = "Dashboard2"
         Me.Size = New System.Drawing.Size(851, 603)
         Me.ResumeLayout(False)
 
     End Sub
 
-    Friend WithEvents btnV01 As Windows.Forms.Button
-    Friend WithEvents btnS03 As Windows.Forms.Button
+    Friend WithEvents btnD4 As Windows.Forms.Button
+    Friend WithEvents btnD3 As Windows.Forms.Button
     Friend WithEvents btnS02 As Windows.Forms.Button
-    Friend WithEvents btnS01 As Windows.Forms.Button
-    Friend WithEvents btnM02 As Windows.Forms.Button
-    Friend WithEvents btnM10 As Windows.Forms.Button
-    Friend WithEvents btnM11 As Windows.Forms.Button
-    Friend WithEvents btnM04 As Windows.Forms.Button
-    Friend WithEvents btnR12 As Windows.Forms.Button
-    Friend WithEvents btnR06 As Windows.Forms.Button
-    Friend WithEvents btnR04 As Windows.Forms.Button
-    Friend WithEvents btnR02 As Windows.Forms.Button
+    Friend WithEvents btnD1 As Windows.Forms.Button
+    Friend WithEvents btnD8 As Windows.Forms.Button
+    Friend WithEvents btnD7 As Windows.Forms.Button
+    Friend WithEvents btnD6 As Windows.Forms.Button
+    Friend WithEvents btnD5 As Windows.Forms.Button
+    Friend WithEvents btnD12 As Windows.Forms.Button
+    Friend WithEvents btnD11 As Windows.Forms.Button
+    Friend WithEvents btnD10 As Windows.Forms.Button
+    Friend WithEvents btnD9 As Windows.Forms.Button
 End Class

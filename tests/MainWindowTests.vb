@@ -47,7 +47,7 @@ Public Class MainWindowTests
         Using host As New Form, d As New NorvaRix.Dashboard2
             host.Controls.Add(d)
             host.Show()
-            Assert.AreEqual({"btnS01"}, d.Controls.OfType(Of Button).Where(Function(b) b.Visible).Select(Function(b) b.Name).ToArray())
+            Assert.AreEqual({"Sales"}, d.Controls.OfType(Of Button).Where(Function(b) b.Visible).Select(Function(b) b.Text).ToArray())
         End Using
     End Sub
 
