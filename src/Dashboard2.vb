@@ -6,7 +6,7 @@ Public Class Dashboard2
     ''' <summary>
     ''' Wired to btnS02, whose rights object is "S02".
     ''' </summary>
-    Private Sub btnD2_Click(sender As Object, e As EventArgs) Handles btnS02.Click
+    Private Sub btnS02_Click(sender As Object, e As EventArgs) Handles btnS02.Click
         OpenTCode("S02")
     End Sub
 

@@ -1,5 +1,5 @@
 Public Class frmPswdOptions
-    Private Sub frmPasswordSettings_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmPswdOptions_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Each failing assignment is skipped, so a field whose setting cannot be read stays blank.
         On Error Resume Next
 

@@ -695,7 +695,7 @@ Public Class frmSales
 
 
     End Sub
-    Private Sub txtLostFocus_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSlipNo.LostFocus
+    Private Sub txtSlipNo_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSlipNo.LostFocus
         On Error Resume Next
 
         Dim ss As New iSlip
@@ -710,7 +710,7 @@ Public Class frmSales
       
     End Sub
     Private Sub cboSliType_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboSlipType.SelectedIndexChanged
-        txtLostFocus_TextChanged(Nothing, Nothing)
+        txtSlipNo_LostFocus(Nothing, Nothing)
     End Sub
     Private Sub cboDisc_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboDisc.SelectedIndexChanged
         On Error Resume Next

@@ -14,7 +14,7 @@ Public Class frmSecurity
 
     End Sub
 
-    Private Sub frmSecurityN_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmSecurity_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Call RefreshBindings()
     End Sub
 

@@ -111,7 +111,7 @@ Public Class frmSettings
     ''' <summary>
     ''' Runs on double-click and writes the picture currently shown.
     ''' </summary>
-    Private Sub picLogo_Click(sender As Object, e As EventArgs) Handles picLogo.DoubleClick
+    Private Sub picLogo_DoubleClick(sender As Object, e As EventArgs) Handles picLogo.DoubleClick
         With SaveFileDialog1
             .Filter = "JPG files|*.jpg|GIF files|*.gif|BMP files|*.bmp|ALL Files|*.*"
             .FilterIndex = 0
@@ -122,7 +122,7 @@ Public Class frmSettings
         End With
     End Sub
 
-    Private Sub picBG_Click(sender As Object, e As EventArgs) Handles picBG.DoubleClick
+    Private Sub picBG_DoubleClick(sender As Object, e As EventArgs) Handles picBG.DoubleClick
         With SaveFileDialog1
             .Filter = "JPG files|*.jpg|GIF files|*.gif|BMP files|*.bmp|ALL Files|*.*"
             .FilterIndex = 0

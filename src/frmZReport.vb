@@ -2,7 +2,7 @@ Option Strict Off
 Option Explicit On
 Imports Microsoft.Reporting.WinForms
 Public Class frmZReport
-	Private Sub frmExpenseReport_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+	Private Sub frmZReport_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 		On Error Resume Next
 		dtpFDate.Value = Now.Date
 	End Sub

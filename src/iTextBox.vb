@@ -96,7 +96,7 @@ Public Class iTextBox
         End Set
     End Property
 
-    Private Sub myTextBox_GotFocus(sender As Object, e As System.EventArgs) Handles Me.GotFocus
+    Private Sub iTextBox_GotFocus(sender As Object, e As System.EventArgs) Handles Me.GotFocus
         Try
             OldBackColor = BackColor
             OldForeColor = ForeColor
@@ -107,7 +107,7 @@ Public Class iTextBox
 
     End Sub
 
-    Private Sub myTextBox_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub iTextBox_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Try
             If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then
                 SendKeys.Send("{TAB}")
@@ -122,7 +122,7 @@ Public Class iTextBox
         End Try
     End Sub
 
-    Private Sub myTextBox_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
+    Private Sub iTextBox_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         Try
             If (mNumericOnly) Then
                 'Allow Backspace Only if Not Numeric
@@ -136,7 +136,7 @@ Public Class iTextBox
         End Try
     End Sub
 
-    Private Sub myTextBox_LostFocus(sender As Object, e As System.EventArgs) Handles Me.LostFocus
+    Private Sub iTextBox_LostFocus(sender As Object, e As System.EventArgs) Handles Me.LostFocus
         On Error Resume Next
         If IsTextChanging Then Exit Sub
         If mNumericOnly = True And mFormatNumber = True Then
@@ -145,7 +145,7 @@ Public Class iTextBox
     End Sub
 
 
-    Private Sub myTextBox_TextChanged(sender As Object, e As System.EventArgs) Handles Me.TextChanged
+    Private Sub iTextBox_TextChanged(sender As Object, e As System.EventArgs) Handles Me.TextChanged
         On Error Resume Next
 
         If mNumericOnly = True And Me.Focused = False And mFormatNumber Then

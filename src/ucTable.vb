@@ -4,7 +4,7 @@ Public Class ucTable
   ' The table whose rows the grid holds; Save writes to it, not to a table picked since.
   Dim LoadedTable As String = ""
 
-  Private Sub frmTable_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+  Private Sub ucTable_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
     On Error Resume Next
 
     With cboGet
