@@ -39,7 +39,7 @@ Public Class Common
         Dim strCon As New System.Data.SqlClient.SqlConnectionStringBuilder
         strCon.ConnectionString = GetConnectionString()
         ' Server and catalog joined by a dash, e.g. "SRV1" and "Shop" give "SRV1-Shop".
-        DatabaseName = strCon.DataSource & "-" & strCon.InitialCatalog.ToString
+        DatabaseName = strCon.DataSource & "-" & strCon.InitialCatalog
     End Function
     Public Shared Function NVL(ByVal s As String, Optional ByVal title As String = "") As String
         On Error Resume Next
@@ -284,7 +284,7 @@ Public Class Common
                     ' numeric boxes store their value and others their text.
                     dr(Mid(c.name, 4, 50)) = txt.value
                 Else
-                    dr(Mid(c.name, 4, 50)) = CType(txt, TextBox).Text
+                    dr(Mid(c.name, 4, 50)) = txt.Text
                 End If
             Else
                 If TypeOf (c) Is iDateTimePicker Then

@@ -110,8 +110,6 @@ Public Class MyXml
 
 
     Public Function GetXMLData() As DataTable
-        Dim dt As New DataTable
-
         Dim newXml As New Xml.XmlDocument
         newXml.Load(settingsfile)
 
@@ -119,8 +117,7 @@ Public Class MyXml
 
         Dim ds As New DataSet
         ds.ReadXml(xnr)
-        dt = ds.Tables(0)
-        Return dt
+        Return ds.Tables(0)
     End Function
 
     Public Function FindFeildLabel(ByVal xmlDataTable As DataTable, ByVal FieldName As String) As String

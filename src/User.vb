@@ -71,9 +71,7 @@ Public NotInheritable Class User
         GetData = dt
     End Function
     Public Function GetServerName() As String
-        Dim strServerName As String
-        strServerName = GetData("select @@SERVERNAME s").Rows(0).Item(0).ToString
-        Return strServerName
+        Return GetData("select @@SERVERNAME s").Rows(0).Item(0).ToString
     End Function
     Public Sub ExecuteNonQuery(ByVal sql As String)
         Try
@@ -222,7 +220,7 @@ Public NotInheritable Class User
     End Sub
     Private Sub CreateSecurityTables(ByVal cn As SqlClient.SqlConnection)
         Dim by As String
-        by = My.Resources.Security.ToString
+        by = My.Resources.Security
         Dim s() As String
         s = Split(by, "GO")
         Dim strCmd As String
@@ -232,7 +230,7 @@ Public NotInheritable Class User
             Try
                 cmd.ExecuteNonQuery()
             Catch ex As Exception
-                Debug.Print(ex.Message.ToString)
+                Debug.Print(ex.Message)
             End Try
             cmd.Dispose()
         Next

@@ -10,7 +10,7 @@ Public Class frmBillPrint
             Dim DocNo As Integer = txtDocID.Text
             obj.PrintBill(DocNo)
         Catch ex As Exception
-            MsgBox(ex.Message, 0 + 16, "Error Printing")
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Error Printing")
         End Try
     End Sub
 
@@ -60,24 +60,24 @@ Public Class frmBillPrint
             Dim DocNo As Integer = txtDocID.Text
 
 
-            ' Cases follow the item order added in Load, so reordering the list changes which
-            ' preview runs. Indexes 0, 2 and -1 (nothing selected) use the default Preview.
+            ' The items added in Load follow enum_InvoiceFormat, so reordering the list changes which
+            ' preview runs. Default, Direct and -1 (nothing selected) use the default Preview.
             Select Case cboInvFormat.SelectedIndex
-                Case 3
+                Case enum_InvoiceFormat.enum_Invoice
                     obj.PreviewA4(DocNo)
-                Case 1
+                Case enum_InvoiceFormat.enum_Default2
                     obj.Preview2(DocNo)
-                Case 4
+                Case enum_InvoiceFormat.enum_Default3
                     obj.Preview3(DocNo)
-                Case 5
+                Case enum_InvoiceFormat.enum_BillWithRemarks
                     obj.Preview4(DocNo)
-                Case 6
+                Case enum_InvoiceFormat.enum_BillWithoutHeader
                     obj.Preview4(DocNo)
                 Case Else
                     obj.Preview(DocNo)
             End Select
         Catch ex As Exception
-            MsgBox(ex.Message, 0 + 16, "Error Printing")
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Error Printing")
         End Try
     End Sub
 End Class

@@ -368,8 +368,6 @@ Public Class frmFinder
         If mFinder.ReturnFieldValues.Count = 0 Then Exit Sub
         If lstFinder.Rows.Count = 0 Then Exit Sub
 
-        Dim f As String = mFinder.ReturnFieldValues(0)
-
         Try
 
             For Each r As DataGridViewRow In lstFinder.Rows

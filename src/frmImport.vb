@@ -156,7 +156,6 @@ Public Class frmImport
                 tmp = mSession.GetData("select top 0 * from iciloc")
                 pBar.Value = 0
                 pBar.Maximum = dt.Rows.Count
-                Dim i As Integer = 0
                 For Each dr As DataRow In dt.Rows
                     Application.DoEvents()
                     tmpDr = tmp.NewRow

@@ -60,7 +60,7 @@ Public Class frmLogin
     Private Sub frmLogin_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         On Error Resume Next
         UsernameTextBox.Text = GetSetting("ARIAPP", "Login", "User", "admin")
-        chkRem.Checked = CBool(GetSetting("ARIAPP", "Login", "Rem", CStr(0)))
+        chkRem.Checked = CBool(GetSetting("ARIAPP", "Login", "Rem", "0"))
         If chkRem.Checked Then
             PasswordTextBox.Text = System.Text.Encoding.Unicode.GetString(System.Security.Cryptography.ProtectedData.Unprotect(Convert.FromBase64String(GetSetting("ARIAPP", "Login", "Pswd", "admin")), Nothing, System.Security.Cryptography.DataProtectionScope.CurrentUser))
         End If

@@ -68,7 +68,7 @@ Public Class frmMain
                 ' A non-numeric fourth field fails conversion, and under On Error Resume Next the
                 ' node keeps its default image.
                 NewNode.ImageIndex = oWord(3)
-                If oWord(0).ToString = "" Then
+                If oWord(0) = "" Then
                     tvMain.Nodes.Add(NewNode)
                 Else
                     If mSecurity.CheckRights(NewNode.Name) Then

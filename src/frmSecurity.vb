@@ -100,7 +100,7 @@ Public Class frmSecurity
 
     Private Sub lstRolesALL_DoubleClick(sender As Object, e As EventArgs) Handles lstRolesALL.DoubleClick
         Try
-            Dim str As String = lstRolesALL.Text.ToString
+            Dim str As String = lstRolesALL.Text
             Dim role As String
             role = InputBox("Update Role...", "Update", str)
             If role <> "" Then

@@ -126,7 +126,7 @@ Public Class iTextBox
         Try
             If (mNumericOnly) Then
                 'Allow Backspace Only if Not Numeric
-                If (Asc(e.KeyChar)) <> 8 _
+                If (Asc(e.KeyChar)) <> Keys.Back _
                     AndAlso Not (IsNumeric(e.KeyChar)) _
                     AndAlso Not (Asc(e.KeyChar)) = 46 Then e.Handled = True
             End If

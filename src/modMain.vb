@@ -98,7 +98,6 @@ Public Class Favourites
             _lasterror = ex.Message
             p_iErrCode = 1
         End Try
-        Update = p_iErrCode
         Return p_iErrCode
     End Function
     Function GetLastError() As String
