@@ -36,10 +36,10 @@ Public Class Common
         Version = My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & ".161"
     End Function
     Public Shared Function DatabaseName() As String
-        Dim strCon As New System.Data.SqlClient.SqlConnectionStringBuilder
-        strCon.ConnectionString = GetConnectionString()
+        Dim builder As New System.Data.SqlClient.SqlConnectionStringBuilder
+        builder.ConnectionString = GetConnectionString()
         ' Server and catalog joined by a dash, e.g. "SRV1" and "Shop" give "SRV1-Shop".
-        DatabaseName = strCon.DataSource & "-" & strCon.InitialCatalog
+        DatabaseName = builder.DataSource & "-" & builder.InitialCatalog
     End Function
     Public Shared Function NVL(ByVal s As String, Optional ByVal title As String = "") As String
         On Error Resume Next
@@ -811,35 +811,35 @@ Public Class Common
     Public Shared Sub ExecuteScriptComplete(ByVal DBConnectionString As String)
         On Error Resume Next
         Dim dbScript As String = My.Resources.db_script_complete
-        Dim strConnection As New SqlConnection
-        strConnection.ConnectionString = DBConnectionString
-        strConnection.Open()
+        Dim cn As New SqlConnection
+        cn.ConnectionString = DBConnectionString
+        cn.Open()
 
         Dim Sql As String
         ' Split cuts at every case-sensitive "GO" anywhere in the text, so the script may contain
         ' it only as batch separators; each batch runs on its own and a failing batch does not
         ' stop the rest.
         For Each Sql In Split(dbScript, "GO")
-            Dim cmd As New SqlCommand(Sql, strConnection)
+            Dim cmd As New SqlCommand(Sql, cn)
             cmd.ExecuteNonQuery()
             cmd.Dispose()
         Next Sql
-        strConnection.Close()
+        cn.Close()
     End Sub
     Private Shared Sub ExecuteScript(ByVal dbScript As String)
         On Error Resume Next
-        Dim strConnection As New SqlConnection
-        strConnection.ConnectionString = Common.GetConnectionString
-        strConnection.Open()
+        Dim cn As New SqlConnection
+        cn.ConnectionString = Common.GetConnectionString
+        cn.Open()
 
         Dim Sql As String
         ' Same batch rule as ExecuteScriptComplete: every "GO" in the script starts a new batch.
         For Each Sql In Split(dbScript, "GO")
-            Dim cmd As New SqlCommand(Sql, strConnection)
+            Dim cmd As New SqlCommand(Sql, cn)
             cmd.ExecuteNonQuery()
             cmd.Dispose()
         Next Sql
-        strConnection.Close()
+        cn.Close()
     End Sub
     Public Shared Function GetDecimals() As Integer
         GetDecimals = 0

@@ -75,15 +75,15 @@ Public Class MyXml
     Public Function GetConnections() As POS_Connections
         Dim xmlDoc As New Xml.XmlDocument
         xmlDoc.Load(connectionsfile)
-        Dim SetupInfo As New POS_Connections
-        Dim SysTypeInfo As Type = SetupInfo.GetType
+        Dim ConnectionInfo As New POS_Connections
+        Dim SysTypeInfo As Type = ConnectionInfo.GetType
         Dim pls = SysTypeInfo.GetProperties()
         For Each pl In pls
             Dim pname As String = pl.Name
             Dim nodes As Xml.XmlNodeList = xmlDoc.GetElementsByTagName(pname)
-            pl.SetValue(SetupInfo, nodes.Item(0).InnerXml)
+            pl.SetValue(ConnectionInfo, nodes.Item(0).InnerXml)
         Next
-        Return SetupInfo
+        Return ConnectionInfo
     End Function
 
 

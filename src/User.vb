@@ -219,10 +219,10 @@ Public NotInheritable Class User
         End If
     End Sub
     Private Sub CreateSecurityTables(ByVal cn As SqlClient.SqlConnection)
-        Dim by As String
-        by = My.Resources.Security
+        Dim script As String
+        script = My.Resources.Security
         Dim s() As String
-        s = Split(by, "GO")
+        s = Split(script, "GO")
         Dim strCmd As String
         Dim cmd As SqlClient.SqlCommand
         For Each strCmd In s

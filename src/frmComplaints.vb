@@ -18,8 +18,8 @@ Public Class frmComplaints
             Dim dt As New DataTable
             dt = ComplaintsBindingSource.DataSource
 
-            Dim str As New MasterData(mSession, "Complaints")
-            str.Save(dt)
+            Dim md As New MasterData(mSession, "Complaints")
+            md.Save(dt)
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Save Error")
         End Try
@@ -30,25 +30,25 @@ Public Class frmComplaints
         ' Cleared first, so a bill with no sales rows leaves an empty list rather than the
         ' previous bill's items.
         cboItemDesc.Items.Clear()
-        Dim ds As New DataTable
+        Dim dt As New DataTable
         Dim billNo As Decimal = CDec(txtBillNo.Value)
         ' Invariant culture keeps the decimal point a dot on any locale, so 12.5 goes into the
         ' query as "12.5", not "12,5".
-        ds = mSession.GetData("select distinct descp from sales where docid=" & billNo.ToString(System.Globalization.CultureInfo.InvariantCulture) & " order by descp")
-        For Each r As DataRow In ds.Rows
+        dt = mSession.GetData("select distinct descp from sales where docid=" & billNo.ToString(System.Globalization.CultureInfo.InvariantCulture) & " order by descp")
+        For Each r As DataRow In dt.Rows
             cboItemDesc.Items.Add(r(0).ToString)
         Next
 
-        ds.Dispose()
+        dt.Dispose()
     End Sub
     Private Sub btnAdd_Click(sender As System.Object, e As System.EventArgs) Handles btnAdd.Click
         Try
-            Dim ds As New DataTable
+            Dim dt As New DataTable
             ' "top 0" returns only the columns, so the one row added below is the only row saved.
-            ds = mSession.GetData("select top 0 * from complaints")
-            Dim rx = ds.NewRow
-            ds.Rows.Add(rx)
-            Dim bs As MasterData
+            dt = mSession.GetData("select top 0 * from complaints")
+            Dim rx = dt.NewRow
+            dt.Rows.Add(rx)
+            Dim md As MasterData
             With rx
                 .Item("BranchID") = Setup.BranchID()
                 .Item("DocID") = Common.NewComplaintNo()
@@ -61,8 +61,8 @@ Public Class frmComplaints
                 .Item("CustRemarks") = txtCustRemarks.Text
                 .Item("MgrRemarks") = txtMgrRemarks.Text
             End With
-            bs = New MasterData(mSession, "Complaints")
-            bs.Save(ds)
+            md = New MasterData(mSession, "Complaints")
+            md.Save(dt)
 
 
             ' Reloads so the listing shows the new query.

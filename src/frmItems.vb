@@ -37,13 +37,13 @@ Public Class frmItems
                 Dim tb As TextBox = DirectCast(ctl, TextBox)
                 ' The bound column is the TextBox name minus "TextBox" (SRateTextBox binds to
                 ' SRate), so every TextBox in GroupBox1 must be named after a column.
-                Dim cn As String = Strings.Left(tb.Name, InStr(tb.Name, "TextBox") - 1)
+                Dim colName As String = Strings.Left(tb.Name, InStr(tb.Name, "TextBox") - 1)
                 ' This runs on every load or search, and a second Text binding on one control
                 ' throws, so old bindings go first.
                 tb.DataBindings.Clear()
                 ' Mono writes a box's text into the row only when the box is left, and its Binding
                 ' constructor drops formattingEnabled (without it a new row's empty number throws).
-                tb.DataBindings.Add(New Binding("Text", MFBindingSource, cn) With {.FormattingEnabled = True, .DataSourceUpdateMode = DataSourceUpdateMode.OnPropertyChanged})
+                tb.DataBindings.Add(New Binding("Text", MFBindingSource, colName) With {.FormattingEnabled = True, .DataSourceUpdateMode = DataSourceUpdateMode.OnPropertyChanged})
             End If
         Next
         MFDataGridView.AutoResizeColumns()

@@ -49,33 +49,33 @@ Public Class frmMain
         tvMain.Visible = False
         tvMain.Nodes.Clear()
 
-        Dim oLoop(), oWord() As String
-        Dim iImg As Integer
+        Dim oEntries(), oFields() As String
+        Dim iNode As Integer
 
-        oLoop = Split(My.Resources.AppMenu, "|")
+        oEntries = Split(My.Resources.AppMenu, "|")
 
-        For Each i As String In oLoop
+        For Each i As String In oEntries
             ' This lets the "Please wait" label paint while the menu loads.
             Application.DoEvents()
 
             ' Each entry is "parent,code,text,imageIndex". An empty parent makes a top-level node.
             ' Entries that do not split into exactly four fields are skipped.
-            oWord = Split(i.Replace(vbCrLf, ""), ",")
-            If oWord.Count = 4 Then
+            oFields = Split(i.Replace(vbCrLf, ""), ",")
+            If oFields.Count = 4 Then
                 Dim NewNode As New TreeNode
-                NewNode.Name = oWord(1)
-                NewNode.Text = oWord(2)
+                NewNode.Name = oFields(1)
+                NewNode.Text = oFields(2)
                 ' A non-numeric fourth field fails conversion, and under On Error Resume Next the
                 ' node keeps its default image.
-                NewNode.ImageIndex = oWord(3)
-                If oWord(0) = "" Then
+                NewNode.ImageIndex = oFields(3)
+                If oFields(0) = "" Then
                     tvMain.Nodes.Add(NewNode)
                 Else
                     If mSecurity.CheckRights(NewNode.Name) Then
                         ' The parent is looked up among nodes already added, so a parent must come
                         ' before its children in the resource. A child whose parent is absent is
                         ' dropped.
-                        Dim Child() As TreeNode = tvMain.Nodes.Find(oWord(0), True)
+                        Dim Parents() As TreeNode = tvMain.Nodes.Find(oFields(0), True)
                         If NewNode.Name = "P01" Then
                             NewNode.Text = "Import from " & BackOffice()
                         End If
@@ -85,8 +85,8 @@ Public Class frmMain
                         ' The shown text gets the code as a prefix, e.g. "P01 - Import from "
                         ' followed by the BackOffice() name.
                         NewNode.Text = NewNode.Name & " - " & NewNode.Text
-                        If Child.Count > 0 Then
-                            Child(0).Nodes.Add(NewNode)
+                        If Parents.Count > 0 Then
+                            Parents(0).Nodes.Add(NewNode)
                         End If
                     End If
                 End If
@@ -96,8 +96,8 @@ Public Class frmMain
 
         ' This runs backwards so that removing a node does not shift the indexes still to be
         ' visited. It drops top-level groups left empty by rights filtering.
-        For iImg = (tvMain.Nodes.Count - 1) To 0 Step -1
-            If tvMain.Nodes(iImg).Nodes.Count = 0 Then tvMain.Nodes(iImg).Remove()
+        For iNode = (tvMain.Nodes.Count - 1) To 0 Step -1
+            If tvMain.Nodes(iNode).Nodes.Count = 0 Then tvMain.Nodes(iNode).Remove()
         Next
 
         For Each oNode As TreeNode In tvMain.Nodes

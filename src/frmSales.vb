@@ -44,12 +44,12 @@ Public Class frmSales
             ' The slip and discount panel starts hidden; Ctrl+H toggles it.
             SplitContainer1.Panel2Collapsed = True
             Reset()
-            Dim ospo As New Setup_Info
-            Dim xspo As New MyXml
-            ospo = xspo.GetData
+            Dim objsetup As New Setup_Info
+            Dim objMyXml As New MyXml
+            objsetup = objMyXml.GetData
             ' AskPrint and ConfirmSave keep their field defaults if setup loading fails.
-            AskPrint = ospo.AskPrint
-            ConfirmSave = ospo.ConfirmSave
+            AskPrint = objsetup.AskPrint
+            ConfirmSave = objsetup.ConfirmSave
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Error")
@@ -111,13 +111,13 @@ Public Class frmSales
                 ttlDisc += Math.Round(((ttlAmt - ttlSamt - ttlDisc) * ttlSper) / 100, 0)
             End If
 
-        'Calculate Advance
-        Dim Advance As Single = 0
+        'Calculate the tax share of the discount
+        Dim DiscTax As Single = 0
         If ttlDisc <> 0 Then
-            ' Despite its name, Advance is the tax share inside the tax-inclusive discount. With
-            ' tax 17 and discount 117: 117 - round(117/117*100) = 17. It is taken off total tax
-            ' below, so tax follows the discounted amount.
-            Advance = ttlDisc - Math.Round(ttlDisc / (100 + GetSalesTax) * 100, 0)
+            ' DiscTax is the tax share inside the tax-inclusive discount. With tax 17 and discount
+            ' 117: 117 - round(117/117*100) = 17. It is taken off total tax below, so tax follows
+            ' the discounted amount.
+            DiscTax = ttlDisc - Math.Round(ttlDisc / (100 + GetSalesTax) * 100, 0)
         End If
 
 
@@ -136,7 +136,7 @@ Public Class frmSales
             Else
                 ' Except for the company name tested above, shown tax is reduced by the tax share
                 ' of the discounts.
-                txtTotalTax.Text = ttlTax - Advance
+                txtTotalTax.Text = ttlTax - DiscTax
             End If
 
             ' Cash and balance are cleared on every recalculation, so cash must be entered again

@@ -23,11 +23,11 @@ Public Class frmSecurity
 
         mUserID = txtUserID.Text
         If mUserID <> "" Then
-            Dim dr As DataTable
-            dr = New DataTable()
-            dr = _session.GetData("select * from susers where userid='" & mUserID.Replace("'", "''") & "'")
-            If dr.Rows.Count > 0 Then
-                With dr.Rows(0)
+            Dim dt As DataTable
+            dt = New DataTable()
+            dt = _session.GetData("select * from susers where userid='" & mUserID.Replace("'", "''") & "'")
+            If dt.Rows.Count > 0 Then
+                With dt.Rows(0)
 
                     txtUserName.Text = .Item("UserName").ToString
                     txtLastLogon.Text = .Item("LastLogOn").ToString
@@ -226,10 +226,10 @@ Public Class frmSecurity
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
         Try
             Dim dr As DataRow = _session.GetData("select * from susers where userid='" & mUserID.Replace("'", "''") & "'").Rows(0)
-            Dim typass As String = mySecurity.GetPassword(mUserID)
+            Dim storedPassword As String = mySecurity.GetPassword(mUserID)
 
             If txtUserName.Text <> dr.Item("UserName").ToString Or txtPassword.Text <> "" Then
-                mySecurity.UpdateUser(mUserID, txtUserName.Text, IIf(txtPassword.Text = "", typass, txtPassword.Text))
+                mySecurity.UpdateUser(mUserID, txtUserName.Text, IIf(txtPassword.Text = "", storedPassword, txtPassword.Text))
             End If
 
             If IIf(chkDisabled.Checked = True, 1, 0) <> dr.Item("Disabled") Then

@@ -29,7 +29,7 @@ Public Class frmSetup
 
     End Sub
 
-    Private Sub ExecuteNonQuery(ByVal db As String)
+    Private Sub CreateDatabase(ByVal db As String)
         Try
             ' Creates the database only if no database of that name exists, so pressing the button
             ' again does nothing here. QUOTENAME brackets the name so it is used as one
@@ -148,7 +148,7 @@ Public Class frmSetup
 
         ' This call shows its own errors, so the table script still runs if creating the database
         ' failed.
-        ExecuteNonQuery(cboDatabase.Text)
+        CreateDatabase(cboDatabase.Text)
         ExecuteScriptComplete(GetSysConnectionString)
     End Sub
 

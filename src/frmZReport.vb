@@ -66,10 +66,10 @@ Public Class frmZReport
 
 			Dim dtExp As New DataTable
 			dtExp = mSession.GetData(stQry)
-			Dim dblCash As Single = 0
+			Dim dblExpense As Single = 0
 			' An aggregate without GROUP BY always yields one row, and isnull makes the amount 0
 			' on a day with no expenses.
-			If dtExp.Rows.Count > 0 Then dblCash = dtExp.Rows(0)("amount")
+			If dtExp.Rows.Count > 0 Then dblExpense = dtExp.Rows(0)("amount")
 
 			Dim Col As DataColumn
 			Col = dtExp.Columns("Descp")
@@ -86,7 +86,7 @@ Public Class frmZReport
 			dtExp.Rows.Add(6, "", 0)
 			' The same cash figure less the day's expenses; with expenses 100 the example gives
 			' 630.
-			dtExp.Rows.Add(7, "Net Cash Deposit", CashAmount - netConSale + netConPurchase - dblCash)
+			dtExp.Rows.Add(7, "Net Cash Deposit", CashAmount - netConSale + netConPurchase - dblExpense)
 			dtExp.Rows.Add(8, "C. C. Sale", CCAmount)
 
 			' Replace the datasource for the report.

@@ -36,7 +36,7 @@ Class ERP
         End Try
     End Sub
     Public Shared Sub ExecuteScript(ByVal dbScript As String)
-        Dim LastCommand As String
+        Dim Batch As String
         ' A failing batch does not stop the later ones, and errors are neither logged nor raised.
         On Error Resume Next
         Dim Con As New SqlClient.SqlConnection()
@@ -46,8 +46,8 @@ Class ERP
         Con.Open()
         ' Batches are cut at lines that hold only GO, as in T-SQL scripts.
         Script = System.Text.RegularExpressions.Regex.Split(dbScript, "^\s*GO\s*$", System.Text.RegularExpressions.RegexOptions.Multiline Or System.Text.RegularExpressions.RegexOptions.IgnoreCase)
-        For Each LastCommand In Script
-            cmd = New SqlClient.SqlCommand(LastCommand, Con)
+        For Each Batch In Script
+            cmd = New SqlClient.SqlCommand(Batch, Con)
             cmd.ExecuteNonQuery()
             cmd.Dispose()
         Next
@@ -72,7 +72,7 @@ Public Class Favourites
         ' "top 0" loads only the table's columns, giving the command builder a schema to build its
         ' insert, update and delete commands from.
         adp = New SqlClient.SqlDataAdapter("SELECT top 0 * FROM TCodesFAV", cn)
-        Dim cmd As New SqlClient.SqlCommandBuilder(adp)
+        Dim cb As New SqlClient.SqlCommandBuilder(adp)
         adp.Fill(ds, _tablename)
         mUser = oSession
         _Session = oSession
