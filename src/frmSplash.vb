@@ -1,5 +1,5 @@
 Public Class frmSplash
-    ' The start (JOBS.md J1): with no connections.xml the database setup comes first, and its Save
+    ' The start: with no connections.xml the database setup comes first, and its Save
     ' ends the program; otherwise the login.
     Private Sub frmSplash_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         lblVersion.Text = "Version " & Common.Version()

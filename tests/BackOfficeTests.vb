@@ -1,6 +1,6 @@
 Imports System.Data.SqlClient
 
-' J46-J48: import from and export to the back-office database (a database of the SQL Server
+' Import from and export to the back-office database (a database of the SQL Server
 ' stand-in made by stubs/BackOffice/<kind>.sql), through frmImport, frmExport and frmSetup.
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
 Public Class BackOfficeTests

@@ -1,4 +1,4 @@
-' J5 tree menu from AppMenu, J8 T-Codes through OpenTCode, xGridNumCol's accepted characters.
+' The tree menu from AppMenu, T-Codes through OpenTCode, xGridNumCol's accepted characters.
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
 Public Class MainWindowTests
     <SetUp>

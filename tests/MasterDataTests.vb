@@ -1,7 +1,7 @@
 Imports System.Data.SqlClient
 Imports NorvaRix
 
-' J32-J36 master data, J43-J45 listings, J53 finder, J54-J55 tools: each opened by its T-Code
+' Master data, listings, the finder and the tools: each opened by its T-Code
 ' and worked through the form's own controls against a fresh database.
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
 Public Class MasterDataTests
@@ -53,7 +53,7 @@ Public Class MasterDataTests
     End Function
 
     <Test>
-    Public Sub J32_ItemAddedFoundEditedAndAudited()
+    Public Sub ItemAddedFoundEditedAndAudited()
         Items()
         Dim f = Opened(Of frmItems)("M02")
         f.BindingNavigatorAddNewItem.PerformClick()
@@ -89,7 +89,7 @@ Public Class MasterDataTests
     End Sub
 
     <Test>
-    Public Sub J33_BrandItemPickedWithFinderSaved()
+    Public Sub BrandItemPickedWithFinderSaved()
         Items()
         Exec("insert into Brands (BrandID, BrandName) values (7, 'Acme')")
         Dim f = Opened(Of frmBrandItems)("M11")
@@ -103,7 +103,7 @@ Public Class MasterDataTests
 
     ' A row is added with the navigator, typed into the grid, and left for another row.
     <Test>
-    Public Sub J34_TableEditorAddsRows()
+    Public Sub TableEditorAddsRows()
         Exec("insert into Brands (BrandID, BrandName) values (1, 'First')")
         Exec("insert into users (UserID, UserName) values ('S0', 'First')")
         For Each t In {({"M04", "Brands", "5", "Zeta"}), ({"M10", "users", "S1", "Sam"})}
@@ -133,7 +133,7 @@ Public Class MasterDataTests
     End Sub
 
     <Test>
-    Public Sub J35_DiscountUserAddedAndRemoved()
+    Public Sub DiscountUserAddedAndRemoved()
         Exec("insert into Discounts (DiscountID, Discount, Per, Amount) values (3, 'Staff', 10, 0)")
         Dim f = Opened(Of frmDiscUsers)("M06")
         f.cboDisc.SelectedValue = 3
@@ -147,7 +147,7 @@ Public Class MasterDataTests
     End Sub
 
     <Test>
-    Public Sub J36_PastedRowsSavedIntoTable()
+    Public Sub PastedRowsSavedIntoTable()
         Exec("insert into Brands (BrandID, BrandName) values (10, 'Old')")
         Dim f = Opened(Of frmCopyCB)("MD06")
         f.cboTable.SelectedItem = "Brands"
@@ -175,7 +175,7 @@ Public Class MasterDataTests
     End Sub
 
     <Test>
-    Public Sub J43_ItemsListingFiltersAndExportsToExcel()
+    Public Sub ItemsListingFiltersAndExportsToExcel()
         Items()
         Dim f = Listing("R02")
         Assert.AreEqual("Items Listing", f.Text)
@@ -195,7 +195,7 @@ Public Class MasterDataTests
     End Sub
 
     <Test>
-    Public Sub J44_UserSalesListing()
+    Public Sub UserSalesListing()
         Items()
         Exec("insert into MSale (DocId, BranchId, DocDate, UserName) values (1, 1, '2024-05-01', 'admin')")
         Exec("insert into DSale (DocId, BranchId, ItemId, Qty, Rate, Amount, UserID) values (1, 1, 'T1', 2, 50, 100, 'ann')")
@@ -207,7 +207,7 @@ Public Class MasterDataTests
     End Sub
 
     <Test>
-    Public Sub J45_AuditLogListing()
+    Public Sub AuditLogListing()
         Items()
         Dim dt = DLPOS.MF.GetDataByItemID("C1")
         dt.Rows(0)("SRate") = 210
@@ -237,7 +237,7 @@ Public Class MasterDataTests
     End Sub
 
     <Test>
-    Public Sub J53_FinderReturnsValuesAndCopies()
+    Public Sub FinderReturnsValuesAndCopies()
         Items()
         Dim b = Opened(Of frmBrandItems)("M11")
         Dim copied As String = Nothing
@@ -254,7 +254,7 @@ Public Class MasterDataTests
     ' Keywords look through every text column; a column filter through that column only; the
     ' second row is joined with AND.
     <Test>
-    Public Sub J53_FinderFilterBuilding()
+    Public Sub FinderFilterBuilding()
         Items()
         Exec("insert into mf (ItemID, Descp, SRate) values ('TEA9', 'Mug', 20)")
         Dim f = Listing("R02")
@@ -297,7 +297,7 @@ Public Class MasterDataTests
     End Sub
 
     <Test>
-    Public Sub J54_SqlConsoleRunsSelectAndNonQuery()
+    Public Sub SqlConsoleRunsSelectAndNonQuery()
         Assert.AreEqual("SM01 opened.", OpenTCode("SM01"))
         Dim q = NorvaRix.My.MyProject.Forms.frmMain.picBG.Controls.OfType(Of ucQuery).Single()
         q.txtSQL.Text = "insert into Brands (BrandID, BrandName) values (21, 'Query')"
@@ -309,7 +309,7 @@ Public Class MasterDataTests
     End Sub
 
     <Test>
-    Public Sub J55_TableBrowserEditsAndSaves()
+    Public Sub TableBrowserEditsAndSaves()
         Exec("insert into Brands (BrandID, BrandName) values (30, 'Before')")
         NorvaRix.My.MyProject.Forms.frmMain.Show()
         Assert.AreEqual("SM03 opened.", OpenTCode("SM03"))

@@ -1,6 +1,6 @@
 Imports System.Data.SqlClient
 
-' J25/J26: a saved bill reaches each layout family: the EMF pages (Default, through the report
+' A saved bill reaches each layout family: the EMF pages (Default, through the report
 ' stand-in and the CUPS PDF printer), the direct print (Printer module) and the preview window.
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
 Public Class PrintTests

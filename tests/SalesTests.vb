@@ -1,7 +1,7 @@
 Imports System.Data.SqlClient
 Imports NorvaRix
 
-' J23-J24 and J27-J31: the sale, HOLD, the FBR invoice number (from stubs/FBR on port 8524),
+' The sale, HOLD, the FBR invoice number (from stubs/FBR on port 8524),
 ' advance slips and their listing, customer queries and visitors, each opened by its T-Code and
 ' worked through the form's own controls against a fresh database; then the sale's totals rules
 ' and its save checks.
@@ -121,7 +121,7 @@ Public Class SalesTests
     End Sub
 
     <Test>
-    Public Sub J23_SaleWithBrandRateLineDiscountSlipAndCash()
+    Public Sub SaleWithBrandRateLineDiscountSlipAndCash()
         Dim slip = AdvanceSlip("Ann", 200)
         Dim f = Opened(Of frmSales)("S01")
         Dim bill = CInt(f.txtDocID.Text)
@@ -146,7 +146,7 @@ Public Class SalesTests
     End Sub
 
     <Test>
-    Public Sub J24_HoldKeepsTheSaleAndOpensAnother()
+    Public Sub HoldKeepsTheSaleAndOpensAnother()
         Dim f = Opened(Of frmSales)("S01")
         Scan(f, "C1")
         f.tsmHold.PerformClick()
@@ -157,7 +157,7 @@ Public Class SalesTests
     End Sub
 
     <Test>
-    Public Sub J27_FbrInvoiceNumberOnTheBillAndThePosFeeInTheNet()
+    Public Sub FbrInvoiceNumberOnTheBillAndThePosFeeInTheNet()
         Fbr("123456", "http://localhost:8524/api/IMSFiscal/GetInvoiceNumberByModel")
         Dim f = Opened(Of frmSales)("S01")
         Dim bill = CInt(f.txtDocID.Text)
@@ -169,7 +169,7 @@ Public Class SalesTests
     End Sub
 
     <Test>
-    Public Sub J27_SaveRefusedWhenTheFbrServiceIsDown()
+    Public Sub SaveRefusedWhenTheFbrServiceIsDown()
         Fbr("123456", "http://localhost:8599/api/IMSFiscal/GetInvoiceNumberByModel")
         Dim f = Opened(Of frmSales)("S01")
         Scan(f, "C1")
@@ -181,7 +181,7 @@ Public Class SalesTests
     End Sub
 
     <Test>
-    Public Sub J28_AdvanceSlipSaved()
+    Public Sub AdvanceSlipSaved()
         Dim f = Opened(Of frmAdvance)("S02")
         Dim no = CInt(f.txtSlipNo.Text)
         f.txtPerson.Text = "Ann"
@@ -194,7 +194,7 @@ Public Class SalesTests
     End Sub
 
     <Test>
-    Public Sub J29_AdvancesListedWithTypeAndUser()
+    Public Sub AdvancesListedWithTypeAndUser()
         AdvanceSlip("Ann", 200)
         AdvanceSlip("Bob", 300)
         Dim f = Opened(Of frmAdvancesList)("R01")
@@ -206,7 +206,7 @@ Public Class SalesTests
     End Sub
 
     <Test>
-    Public Sub J30_ComplaintSavedWithItemOfTheBill()
+    Public Sub ComplaintSavedWithItemOfTheBill()
         Exec("insert into complaint_types values (1, 'Size'), (2, 'Colour')")
         Exec("insert into msale (DocId, BranchId, DocDate) values (5, 1, '2024-01-01')")
         Exec("insert into dsale (DocId, BranchId, ItemId, Qty) values (5, 1, 'A1', 1)")
@@ -223,7 +223,7 @@ Public Class SalesTests
     End Sub
 
     <Test>
-    Public Sub J31_VisitorSaved()
+    Public Sub VisitorSaved()
         Dim f = Opened(Of frmVisitors)("V01")
         f.BindingNavigatorAddNewItem.PerformClick()
         Type(f.VisitorsDataGridView, 0, "VisitorName", "Ann")
@@ -236,7 +236,7 @@ Public Class SalesTests
     End Sub
 
     <Test>
-    Public Sub J42_TaxReportTakesTheBillDiscountOnce()
+    Public Sub TaxReportTakesTheBillDiscountOnce()
         Exec("insert into msale (DocId, BranchId, DocDate, Disc, Stax, FBR_InvoiceNo) values (5, 1, '" & Format(Today, "yyyy-MM-dd") & "', 10, 17, 'INV5')")
         Exec("insert into dsale (DocId, BranchId, ItemId, Qty, Rate, Amount, NetAmount, TaxAmt) values (5, 1, 'A1', 1, 1170, 1170, 1170, 170), (5, 1, 'C1', 1, 1000, 1000, 1000, 0)")
         Opened(Of frmTaxRpt)("R07").btnPreview.PerformClick()

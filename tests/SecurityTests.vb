@@ -1,4 +1,4 @@
-' J2 log in, J3 change password, J15 log out entry, J49 users/roles/rights, J50 password policy.
+' Log in, change password, the log out entry, users/roles/rights and the password policy.
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
 Public Class SecurityTests
     <Test>
@@ -101,7 +101,7 @@ Public Class SecurityTests
         Assert.AreEqual("admin", filled)
     End Sub
 
-    ' J49: the user's password is not shown; Save keeps it unless a new one is typed, and an
+    ' The user's password is not shown; Save keeps it unless a new one is typed, and an
     ' unknown user ID is an error shown.
     <Test>
     Public Sub UserFormKeepsThePasswordHiddenAndShowsSaveErrors()

@@ -1,7 +1,7 @@
 Imports System.Data.SqlClient
 Imports System.Drawing
 
-' J48 database setup (frmSetup), J51 application options (frmOptions), J52 company settings
+' Database setup (frmSetup), application options (frmOptions), company settings
 ' (frmSettings), and the settings file they share (MyXml).
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
 Public Class SettingsTests

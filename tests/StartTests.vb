@@ -1,4 +1,4 @@
-' J1: the start shows frmSplash, then frmSetup while connections.xml is absent.
+' The start shows frmSplash, then frmSetup while connections.xml is absent.
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
 Public Class StartTests
     <Test>

@@ -1,4 +1,4 @@
-' J37-J40: stock movement, movement history, stock enquiry and barcode labels, each through its
+' Stock movement, movement history, stock enquiry and barcode labels, each through its
 ' form on a fresh database.
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
 Public Class StockTests
